@@ -10,7 +10,7 @@ Imports System.ServiceModel
 Imports System.Data.OleDb
 Imports System.Linq
 Imports System.Collections.Generic
-Imports JalsaTor.DrareNexJobs
+Imports JalsaTor.MoveManJobs
 Imports System.Xml.Serialization
 Imports System.Configuration
 Imports log4net
@@ -43,14 +43,12 @@ Partial Public Class Main
 
 
     'WS Object
-    Private drareNexMobileService As DrareNexMobileWebService.Service1SoapClient
 
 
     Private xmlWriter As XmlTextWriter = Nothing
     Private linq As LinqToSql
     Private fileName As String = String.Empty
     Private zipFileName As String = String.Empty
-    Private drareNexMobileJob As DrareNexMobileJobs = Nothing
     Private transaction As SqlTransaction = Nothing
     Public Shared ConnectionString As String = String.Empty
 
@@ -82,9 +80,9 @@ Partial Public Class Main
             log.Info("==============================")
 
 
-            drareNexMobileJob = New DrareNexMobileJobs(sqlConnection, log)
+            moveManMobileJob = New MoveManMobileJobs(sqlConnection, log)
 
-            drareNexMobileService = New DrareNexMobileWebService.Service1SoapClient()
+            moveManMobileService = New MoveManMobileWebService.Service1SoapClient()
 
             linq = New LinqToSql
 
@@ -128,7 +126,7 @@ Partial Public Class Main
         Finally
             Cursor = Cursors.Default
             SetStatusMessage("Ready")
-            ' The same connection object is handed to DrareNexMobileJobs in the constructor, so
+            ' The same connection object is handed to MoveManMobileJobs in the constructor, so
             ' closing it here also closes it for that object.
             If Not sqlConnection Is Nothing Then
                 If sqlConnection.State = ConnectionState.Open Then
@@ -175,7 +173,7 @@ Partial Public Class Main
                         log.Info("Checking appointment is exist on the server")
                         ' Rows the service already holds for this mover are skipped, so running
                         ' the upload again does not send duplicates.
-                        Dim appointmentExist As Boolean = drareNexMobileService.CheckAppointmentByAppIDAndMoverID(appointmentID, moverCompanyID)
+                        Dim appointmentExist As Boolean = moveManMobileService.CheckAppointmentByAppIDAndMoverID(appointmentID, moverCompanyID)
 
                         If appointmentExist = False Then
                             log.Info(String.Format("Appointment {0} does not exist on the server", Convert.ToString(appointmentID)))
@@ -189,7 +187,7 @@ Partial Public Class Main
                                 SetStatusMessage("Uploading survey data for appointment ID " + appointmentID.ToString())
 
                                 log.Info(String.Format("Uploading survey data for appointment ID {0}", appointmentID.ToString()))
-                                Dim result As String = drareNexMobileService.DrareNexMobileMoverUpload1(moverCompanyID, appointmentID, appointmentDate, appointmentText, userEmail, zipSurveyData, ".zip", Nothing, ConfigurationManager.AppSettings("version").ToString())
+                                Dim result As String = moveManMobileService.MoveManMobileMoverUpload1(moverCompanyID, appointmentID, appointmentDate, appointmentText, userEmail, zipSurveyData, ".zip", Nothing, ConfigurationManager.AppSettings("version").ToString())
                                 ' Drops the last period and everything after it. A result with no
                                 ' period makes Remove throw, which ends the loop through the
                                 ' Catch.
@@ -254,7 +252,7 @@ Partial Public Class Main
         Me.lblApplicationStatusMessage = New System.Windows.Forms.ToolStripStatusLabel()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblVersion = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.cmdDrareNexMobileJobs = New System.Windows.Forms.Button()
+        Me.cmdMoveManMobileJobs = New System.Windows.Forms.Button()
         Me.cmdDownloadJobData = New System.Windows.Forms.Button()
         Me.StatusStrip1.SuspendLayout()
         Me.SuspendLayout()
@@ -318,14 +316,14 @@ Partial Public Class Main
         Me.lblVersion.Text = "ToolStripStatusLabel1"
         Me.lblVersion.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'cmdDrareNexMobileJobs
+        'cmdMoveManMobileJobs
         '
-        Me.cmdDrareNexMobileJobs.Location = New System.Drawing.Point(23, 183)
-        Me.cmdDrareNexMobileJobs.Name = "cmdDrareNexMobileJobs"
-        Me.cmdDrareNexMobileJobs.Size = New System.Drawing.Size(259, 40)
-        Me.cmdDrareNexMobileJobs.TabIndex = 4
-        Me.cmdDrareNexMobileJobs.Text = "Upload DrareNex Mobile Jobs"
-        Me.cmdDrareNexMobileJobs.UseVisualStyleBackColor = True
+        Me.cmdMoveManMobileJobs.Location = New System.Drawing.Point(23, 183)
+        Me.cmdMoveManMobileJobs.Name = "cmdMoveManMobileJobs"
+        Me.cmdMoveManMobileJobs.Size = New System.Drawing.Size(259, 40)
+        Me.cmdMoveManMobileJobs.TabIndex = 4
+        Me.cmdMoveManMobileJobs.Text = "Upload DrareNex Mobile Jobs"
+        Me.cmdMoveManMobileJobs.UseVisualStyleBackColor = True
         '
         'cmdDownloadJobData
         '
@@ -343,7 +341,7 @@ Partial Public Class Main
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ClientSize = New System.Drawing.Size(304, 310)
         Me.Controls.Add(Me.cmdDownloadJobData)
-        Me.Controls.Add(Me.cmdDrareNexMobileJobs)
+        Me.Controls.Add(Me.cmdMoveManMobileJobs)
         Me.Controls.Add(Me.cmdSettings)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.lblUserName)
@@ -369,7 +367,7 @@ Partial Public Class Main
     Friend WithEvents lblApplicationStatusMessage As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblVersion As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents cmdDrareNexMobileJobs As System.Windows.Forms.Button
+    Friend WithEvents cmdMoveManMobileJobs As System.Windows.Forms.Button
     Friend WithEvents cmdDownloadJobData As System.Windows.Forms.Button
 
 End Class

@@ -4,7 +4,7 @@ Imports System.Xml
 Imports Ionic.Zip
 Imports log4net
 Imports MoveMan_Trading.DataSet_TradingResults
-Imports JalsaTor.MoveManMobileWebService
+Imports TeldaNex.MoveManMobileWebService
 
 Partial Public Class Main
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.Xml.Serialization
 
-Namespace DrareNexMobileWebService
+Namespace MoveManMobileWebService
     
     '''<remarks/>
     <System.SerializableAttribute(),  _

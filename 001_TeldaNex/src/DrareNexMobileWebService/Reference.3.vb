@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Imports System.Diagnostics
 Imports System.Xml.Serialization
 
-Namespace DrareNexMobileWebService
+Namespace MoveManMobileWebService
 
     ''' <summary>
     ''' Data row for one appointment passed between the office system and a tablet. XmlSerializer
@@ -15,11 +15,11 @@ Namespace DrareNexMobileWebService
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
-    Public Class tblDrareNexMobile
+    Public Class tblMoveManMobile
         Inherits Object
         Implements System.ComponentModel.INotifyPropertyChanged
 
-        Private drareNexMobileIDField As Integer
+        Private moveManMobileIDField As Integer
 
         Private moverCompanyIDField As Integer
 
@@ -51,13 +51,13 @@ Namespace DrareNexMobileWebService
         ''' shifts the expected sequence for every element after it.
         ''' </summary>
         <System.Xml.Serialization.XmlElementAttribute(Order:=0)>  _
-        Public Property DrareNexMobileID() As Integer
+        Public Property MoveManMobileID() As Integer
             Get
-                Return Me.drareNexMobileIDField
+                Return Me.moveManMobileIDField
             End Get
             Set
-                Me.drareNexMobileIDField = value
-                Me.RaisePropertyChanged("DrareNexMobileID")
+                Me.moveManMobileIDField = value
+                Me.RaisePropertyChanged("MoveManMobileID")
             End Set
         End Property
 
@@ -228,8 +228,8 @@ Namespace DrareNexMobileWebService
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
-     System.ServiceModel.MessageContractAttribute(WrapperName:="DrareNexMobileMoverUpload", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
-    Public Class DrareNexMobileMoverUploadRequest
+     System.ServiceModel.MessageContractAttribute(WrapperName:="MoveManMobileMoverUpload", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
+    Public Class MoveManMobileMoverUploadRequest
 
         ''' <summary>
         ''' MessageBodyMember Order fixes the sequence of child elements inside the wrapper. The
@@ -285,7 +285,7 @@ Namespace DrareNexMobileWebService
     End Class
 
     ''' <summary>
-    ''' Same first seven body members as DrareNexMobileMoverUploadRequest, in the same order, plus
+    ''' Same first seven body members as MoveManMobileMoverUploadRequest, in the same order, plus
     ''' the two version strings at Order 7 and 8.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -347,8 +347,8 @@ Namespace DrareNexMobileWebService
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
-     System.ServiceModel.MessageContractAttribute(WrapperName:="DrareNexMobilePreferenceUpload", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
-    Public Class DrareNexMobilePreferenceUploadRequest
+     System.ServiceModel.MessageContractAttribute(WrapperName:="MoveManMobilePreferenceUpload", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
+    Public Class MoveManMobilePreferenceUploadRequest
 
         <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://tempuri.org/", Order:=0)>  _
         Public emailAddress As String
@@ -379,8 +379,8 @@ Namespace DrareNexMobileWebService
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
-     System.ServiceModel.MessageContractAttribute(WrapperName:="DrareNexMobileTabletDownloadList", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
-    Public Class DrareNexMobileTabletDownloadListRequest
+     System.ServiceModel.MessageContractAttribute(WrapperName:="MoveManMobileTabletDownloadList", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
+    Public Class MoveManMobileTabletDownloadListRequest
 
         ''' <summary>
         ''' The email and password are sent as ordinary body elements, in the same first two
@@ -414,8 +414,8 @@ Namespace DrareNexMobileWebService
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
-     System.ServiceModel.MessageContractAttribute(WrapperName:="DrareNexMobileTabletDownloadData", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
-    Public Class DrareNexMobileTabletDownloadDataRequest
+     System.ServiceModel.MessageContractAttribute(WrapperName:="MoveManMobileTabletDownloadData", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
+    Public Class MoveManMobileTabletDownloadDataRequest
 
         <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://tempuri.org/", Order:=0)>  _
         Public email As String
@@ -424,29 +424,29 @@ Namespace DrareNexMobileWebService
         Public password As String
 
         ''' <summary>
-        ''' Identifies one row by the DrareNexMobileID that the list call returned in
-        ''' tblDrareNexMobile.
+        ''' Identifies one row by the MoveManMobileID that the list call returned in
+        ''' tblMoveManMobile.
         ''' </summary>
         <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://tempuri.org/", Order:=2)>  _
-        Public drareNexMobileID As Integer
+        Public moveManMobileID As Integer
 
         Public Sub New()
             MyBase.New
         End Sub
 
-        Public Sub New(ByVal email As String, ByVal password As String, ByVal drareNexMobileID As Integer)
+        Public Sub New(ByVal email As String, ByVal password As String, ByVal moveManMobileID As Integer)
             MyBase.New
             Me.email = email
             Me.password = password
-            Me.drareNexMobileID = drareNexMobileID
+            Me.moveManMobileID = moveManMobileID
         End Sub
     End Class
 
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
-     System.ServiceModel.MessageContractAttribute(WrapperName:="DrareNexMobileTabletUpload", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
-    Public Class DrareNexMobileTabletUploadRequest
+     System.ServiceModel.MessageContractAttribute(WrapperName:="MoveManMobileTabletUpload", WrapperNamespace:="http://tempuri.org/", IsWrapped:=True)>  _
+    Public Class MoveManMobileTabletUploadRequest
 
         <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://tempuri.org/", Order:=0)>  _
         Public email As String
@@ -455,7 +455,7 @@ Namespace DrareNexMobileWebService
         Public password As String
 
         <System.ServiceModel.MessageBodyMemberAttribute([Namespace]:="http://tempuri.org/", Order:=2)>  _
-        Public drareNexMobileID As Integer
+        Public moveManMobileID As Integer
 
         ''' <summary>
         ''' The wire element is "moverComanyID" as spelled. It must stay identical to the service's
@@ -475,11 +475,11 @@ Namespace DrareNexMobileWebService
             MyBase.New
         End Sub
 
-        Public Sub New(ByVal email As String, ByVal password As String, ByVal drareNexMobileID As Integer, ByVal moverComanyID As Integer, ByVal uploadedFile() As Byte, ByVal uploadedFileExt As String)
+        Public Sub New(ByVal email As String, ByVal password As String, ByVal moveManMobileID As Integer, ByVal moverComanyID As Integer, ByVal uploadedFile() As Byte, ByVal uploadedFileExt As String)
             MyBase.New
             Me.email = email
             Me.password = password
-            Me.drareNexMobileID = drareNexMobileID
+            Me.moveManMobileID = moveManMobileID
             Me.moverComanyID = moverComanyID
             Me.uploadedFile = uploadedFile
             Me.uploadedFileExt = uploadedFileExt

@@ -6,7 +6,7 @@ Imports System.Diagnostics
 Imports System.Xml.Serialization
 Imports System.ServiceModel
 
-Namespace DrareNexMobileWebService
+Namespace MoveManMobileWebService
     
     ''' <summary>
     ''' Request body for the InsertOrUpdateSurveyPresentation call. IsWrapped puts all body members

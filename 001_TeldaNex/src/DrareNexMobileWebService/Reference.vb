@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace DrareNexMobileWebService
+Namespace MoveManMobileWebService
     
     ''' <summary>
     ''' Crew and checklist values for one job, sent to and from the web service as XML. The XmlType
@@ -134,7 +134,7 @@ Namespace DrareNexMobileWebService
         
         ''' <summary>
         ''' OrderID, CollectionQuantity and DeliveryQuantity are the same names and types as on
-        ''' tblDrareNexMobileJobCheckListDetail.
+        ''' tblMoveManMobileJobCheckListDetail.
         ''' </summary>
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true, Order:=7)>  _
         Public Property OrderID() As System.Nullable(Of Integer)
@@ -194,7 +194,7 @@ Namespace DrareNexMobileWebService
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
-    Public Class tblDrareNexMobileJobCheckListDetail
+    Public Class tblMoveManMobileJobCheckListDetail
         Inherits Object
         Implements System.ComponentModel.INotifyPropertyChanged
         
@@ -202,13 +202,13 @@ Namespace DrareNexMobileWebService
         ''' This ID is a plain Integer, so it is always written. If the element is absent on read,
         ''' the value is 0.
         ''' </summary>
-        Private drareNexMobileJobCheckListDetailIDField As Integer
+        Private moveManMobileJobCheckListDetailIDField As Integer
         
         ''' <summary>
         ''' Nullable, so a line can travel without a parent checklist ID; that case is sent as a nil
         ''' element.
         ''' </summary>
-        Private drareNexMobileJobCheckListIDField As System.Nullable(Of Integer)
+        Private moveManMobileJobCheckListIDField As System.Nullable(Of Integer)
         
         Private checkListItemField As String
         
@@ -223,24 +223,24 @@ Namespace DrareNexMobileWebService
         Private deliveryImageField() As Byte
         
         <System.Xml.Serialization.XmlElementAttribute(Order:=0)>  _
-        Public Property DrareNexMobileJobCheckListDetailID() As Integer
+        Public Property MoveManMobileJobCheckListDetailID() As Integer
             Get
-                Return Me.drareNexMobileJobCheckListDetailIDField
+                Return Me.moveManMobileJobCheckListDetailIDField
             End Get
             Set
-                Me.drareNexMobileJobCheckListDetailIDField = value
-                Me.RaisePropertyChanged("DrareNexMobileJobCheckListDetailID")
+                Me.moveManMobileJobCheckListDetailIDField = value
+                Me.RaisePropertyChanged("MoveManMobileJobCheckListDetailID")
             End Set
         End Property
         
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true, Order:=1)>  _
-        Public Property DrareNexMobileJobCheckListID() As System.Nullable(Of Integer)
+        Public Property MoveManMobileJobCheckListID() As System.Nullable(Of Integer)
             Get
-                Return Me.drareNexMobileJobCheckListIDField
+                Return Me.moveManMobileJobCheckListIDField
             End Get
             Set
-                Me.drareNexMobileJobCheckListIDField = value
-                Me.RaisePropertyChanged("DrareNexMobileJobCheckListID")
+                Me.moveManMobileJobCheckListIDField = value
+                Me.RaisePropertyChanged("MoveManMobileJobCheckListID")
             End Set
         End Property
         
@@ -332,13 +332,13 @@ Namespace DrareNexMobileWebService
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
-    Public Class tblCustomDrareNexMobileJobCheckList
+    Public Class tblCustomMoveManMobileJobCheckList
         Inherits Object
         Implements System.ComponentModel.INotifyPropertyChanged
         
         ''' <summary>
         ''' MoverCompanyID is a plain Integer here, so it is always written and reads as 0 if it was
-        ''' never set. On tblDrareNexMobileJobCheckList the same name is Nullable(Of Integer).
+        ''' never set. On tblMoveManMobileJobCheckList the same name is Nullable(Of Integer).
         ''' </summary>
         Private moverCompanyIDField As Integer
         
@@ -375,14 +375,14 @@ Namespace DrareNexMobileWebService
     
     ''' <summary>
     ''' Checklist header for one job and employee. Detail lines point back to it through
-    ''' DrareNexMobileJobCheckListID.
+    ''' MoveManMobileJobCheckListID.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3761.0"),  _
      System.SerializableAttribute(),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
-    Public Class tblDrareNexMobileJobCheckList
+    Public Class tblMoveManMobileJobCheckList
         Inherits Object
         Implements System.ComponentModel.INotifyPropertyChanged
         
@@ -390,7 +390,7 @@ Namespace DrareNexMobileWebService
         ''' The header ID is a plain Integer. If the element is missing it reads as 0, so 0 cannot
         ''' be told apart from an unset value.
         ''' </summary>
-        Private drareNexMobileJobCheckListIDField As Integer
+        Private moveManMobileJobCheckListIDField As Integer
         
         Private moverCompanyIDField As System.Nullable(Of Integer)
         
@@ -405,13 +405,13 @@ Namespace DrareNexMobileWebService
         Private workstationToField As String
         
         <System.Xml.Serialization.XmlElementAttribute(Order:=0)>  _
-        Public Property DrareNexMobileJobCheckListID() As Integer
+        Public Property MoveManMobileJobCheckListID() As Integer
             Get
-                Return Me.drareNexMobileJobCheckListIDField
+                Return Me.moveManMobileJobCheckListIDField
             End Get
             Set
-                Me.drareNexMobileJobCheckListIDField = value
-                Me.RaisePropertyChanged("DrareNexMobileJobCheckListID")
+                Me.moveManMobileJobCheckListIDField = value
+                Me.RaisePropertyChanged("MoveManMobileJobCheckListID")
             End Set
         End Property
         
@@ -496,11 +496,11 @@ Namespace DrareNexMobileWebService
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
-    Public Class tblDrareNexMobileJobCheckListDefault
+    Public Class tblMoveManMobileJobCheckListDefault
         Inherits Object
         Implements System.ComponentModel.INotifyPropertyChanged
         
-        Private drareNexMobileJobCheckListDefaultIDField As Integer
+        Private moveManMobileJobCheckListDefaultIDField As Integer
         
         ''' <summary>
         ''' This MoverCompanyID is a non-nullable Integer and is always written, unlike the Nullable
@@ -515,13 +515,13 @@ Namespace DrareNexMobileWebService
         Private orderIDField As System.Nullable(Of Integer)
         
         <System.Xml.Serialization.XmlElementAttribute(Order:=0)>  _
-        Public Property DrareNexMobileJobCheckListDefaultID() As Integer
+        Public Property MoveManMobileJobCheckListDefaultID() As Integer
             Get
-                Return Me.drareNexMobileJobCheckListDefaultIDField
+                Return Me.moveManMobileJobCheckListDefaultIDField
             End Get
             Set
-                Me.drareNexMobileJobCheckListDefaultIDField = value
-                Me.RaisePropertyChanged("DrareNexMobileJobCheckListDefaultID")
+                Me.moveManMobileJobCheckListDefaultIDField = value
+                Me.RaisePropertyChanged("MoveManMobileJobCheckListDefaultID")
             End Set
         End Property
         
@@ -679,7 +679,7 @@ Namespace DrareNexMobileWebService
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
-    Public Class tblCustomDrareNexMobileJobDamge
+    Public Class tblCustomMoveManMobileJobDamge
         Inherits Object
         Implements System.ComponentModel.INotifyPropertyChanged
         
@@ -688,7 +688,7 @@ Namespace DrareNexMobileWebService
         ''' <summary>
         ''' ImageData is a String, so the serializer writes it out as given with no base64
         ''' conversion. This differs from the Byte() image properties on
-        ''' tblDrareNexMobileJobCheckListDetail, which are base64-encoded.
+        ''' tblMoveManMobileJobCheckListDetail, which are base64-encoded.
         ''' </summary>
         Private imageDataField As String
         

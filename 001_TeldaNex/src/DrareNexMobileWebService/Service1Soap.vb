@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 
-Namespace DrareNexMobileWebService
+Namespace MoveManMobileWebService
     
     ''' <summary>
     ''' Updating the service reference rewrites this file, so edits made here by hand do not
@@ -11,7 +11,7 @@ Namespace DrareNexMobileWebService
     ''' fails when the client object is created, before any operation is called.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
-     System.ServiceModel.ServiceContractAttribute(ConfigurationName:="DrareNexMobileWebService.Service1Soap")>  _
+     System.ServiceModel.ServiceContractAttribute(ConfigurationName:="MoveManMobileWebService.Service1Soap")>  _
     Public Interface Service1Soap
         
         ''' <summary>
@@ -32,91 +32,91 @@ Namespace DrareNexMobileWebService
         ''' The request and response types carry the parameters for this call. The method blocks
         ''' until the whole reply has been read or a fault is thrown.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileLogon", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileLogon", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileLogon(ByVal request As DrareNexMobileLogonRequest) As DrareNexMobileLogonResponse
+        Function MoveManMobileLogon(ByVal request As MoveManMobileLogonRequest) As MoveManMobileLogonResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileEmployeeRegistration", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileEmployeeRegistration", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileEmployeeRegistration(ByVal email As String, ByVal password As String, ByVal isDrareNexForSurveys As Boolean) As String
+        Function MoveManMobileEmployeeRegistration(ByVal email As String, ByVal password As String, ByVal isMoveManForSurveys As Boolean) As String
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/ChangeDrareNexMobilePassword", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/ChangeMoveManMobilePassword", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function ChangeDrareNexMobilePassword(ByVal email As String, ByVal password As String) As Object
+        Function ChangeMoveManMobilePassword(ByVal email As String, ByVal password As String) As Object
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileEncryptedPassword", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileEncryptedPassword", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileEncryptedPassword(ByVal email As String, ByVal password As String) As String
+        Function MoveManMobileEncryptedPassword(ByVal email As String, ByVal password As String) As String
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileDecryptedPassword", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileDecryptedPassword", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileDecryptedPassword(ByVal encryptedPassword As String) As String
+        Function MoveManMobileDecryptedPassword(ByVal encryptedPassword As String) As String
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileMoverUpload", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileMoverUpload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileMoverUpload(ByVal request As DrareNexMobileMoverUploadRequest) As DrareNexMobileMoverUploadResponse
+        Function MoveManMobileMoverUpload(ByVal request As MoveManMobileMoverUploadRequest) As MoveManMobileMoverUploadResponse
         
         ''' <summary>
         ''' The operation on the wire is NewUpload, chosen by the Action, not by the method name.
-        ''' The suffix only keeps this method apart from DrareNexMobileMoverUpload, because one
+        ''' The suffix only keeps this method apart from MoveManMobileMoverUpload, because one
         ''' contract cannot hold two operations with the same name.
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/NewUpload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileMoverUpload1(ByVal request As NewUpload) As NewUpload1
+        Function MoveManMobileMoverUpload1(ByVal request As NewUpload) As NewUpload1
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobilePreferenceUpload", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobilePreferenceUpload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobilePreferenceUpload(ByVal request As DrareNexMobilePreferenceUploadRequest) As DrareNexMobilePreferenceUploadResponse
+        Function MoveManMobilePreferenceUpload(ByVal request As MoveManMobilePreferenceUploadRequest) As MoveManMobilePreferenceUploadResponse
         
         ''' <summary>
         ''' The Action is matched literally by the service, so its spelling must be kept exactly as
         ''' written.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobilePreferenceDownlaod", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobilePreferenceDownlaod", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobilePreferenceDownlaod(ByVal request As DrareNexMobilePreferenceDownlaodRequest) As DrareNexMobilePreferenceDownlaodResponse
+        Function MoveManMobilePreferenceDownlaod(ByVal request As MoveManMobilePreferenceDownlaodRequest) As MoveManMobilePreferenceDownlaodResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileTabletDownloadList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileTabletDownloadList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileTabletDownloadList(ByVal request As DrareNexMobileTabletDownloadListRequest) As DrareNexMobileTabletDownloadListResponse
+        Function MoveManMobileTabletDownloadList(ByVal request As MoveManMobileTabletDownloadListRequest) As MoveManMobileTabletDownloadListResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileTabletDownloadData", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileTabletDownloadData", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileTabletDownloadData(ByVal request As DrareNexMobileTabletDownloadDataRequest) As DrareNexMobileTabletDownloadDataResponse
+        Function MoveManMobileTabletDownloadData(ByVal request As MoveManMobileTabletDownloadDataRequest) As MoveManMobileTabletDownloadDataResponse
         
         ''' <summary>
         ''' This variant sends no tabletVersion; use the one with the suffix 1 when that value must
         ''' reach the service.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileTabletDownloadDataSuccess", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileTabletDownloadDataSuccess", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileTabletDownloadDataSuccess(ByVal email As String, ByVal password As String, ByVal drareNexMobileID As Integer) As Boolean
+        Function MoveManMobileTabletDownloadDataSuccess(ByVal email As String, ByVal password As String, ByVal moveManMobileID As Integer) As Boolean
         
         ''' <summary>
-        ''' This is a separate operation from DrareNexMobileTabletDownloadDataSuccess, with its own
+        ''' This is a separate operation from MoveManMobileTabletDownloadDataSuccess, with its own
         ''' Action. The choice between them is made by which method is called, and only this one
         ''' sends tabletVersion.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileTabletDownloadDataSuccess1", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileTabletDownloadDataSuccess1", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileTabletDownloadDataSuccess1(ByVal email As String, ByVal password As String, ByVal drareNexMobileID As Integer, ByVal tabletVersion As String) As Boolean
+        Function MoveManMobileTabletDownloadDataSuccess1(ByVal email As String, ByVal password As String, ByVal moveManMobileID As Integer, ByVal tabletVersion As String) As Boolean
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileTabletUpload", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileTabletUpload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileTabletUpload(ByVal request As DrareNexMobileTabletUploadRequest) As DrareNexMobileTabletUploadResponse
+        Function MoveManMobileTabletUpload(ByVal request As MoveManMobileTabletUploadRequest) As MoveManMobileTabletUploadResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileMoverDownloadList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileMoverDownloadList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileMoverDownloadList(ByVal request As DrareNexMobileMoverDownloadListRequest) As DrareNexMobileMoverDownloadListResponse
+        Function MoveManMobileMoverDownloadList(ByVal request As MoveManMobileMoverDownloadListRequest) As MoveManMobileMoverDownloadListResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileMoverDownload", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileMoverDownload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileMoverDownload(ByVal request As DrareNexMobileMoverDownloadRequest) As DrareNexMobileMoverDownloadResponse
+        Function MoveManMobileMoverDownload(ByVal request As MoveManMobileMoverDownloadRequest) As MoveManMobileMoverDownloadResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileMoverDownloadSuccess", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileMoverDownloadSuccess", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileMoverDownloadSuccess(ByVal moverCompanyID As Integer, ByVal drareNexMobileID As Integer) As Boolean
+        Function MoveManMobileMoverDownloadSuccess(ByVal moverCompanyID As Integer, ByVal moveManMobileID As Integer) As Boolean
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertOrUpdateSurveyStandardItems", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
@@ -226,9 +226,9 @@ Namespace DrareNexMobileWebService
         ''' moverCompanyID is a String here, while most operations take it as an Integer, so the
         ''' caller converts it first.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileFinishSurveyDownload", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileFinishSurveyDownload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileFinishSurveyDownload(ByRef fileNames() As String, ByVal moverCompanyID As String) As Byte()()
+        Function MoveManMobileFinishSurveyDownload(ByRef fileNames() As String, ByVal moverCompanyID As String) As Byte()()
         
         ''' <summary>
         ''' Both IDs are Integers, so both are always sent. A zero goes to the service as zero, not
@@ -236,11 +236,11 @@ Namespace DrareNexMobileWebService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/checkMoverDownloadedDate", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function checkMoverDownloadedDate(ByVal drareNexMobileID As Integer, ByVal moverCompanyID As Integer) As Boolean
+        Function checkMoverDownloadedDate(ByVal moveManMobileID As Integer, ByVal moverCompanyID As Integer) As Boolean
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/getFinishedButNotDownloadedSurvey", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function getFinishedButNotDownloadedSurvey(ByVal moverCompanyID As Integer) As tblDrareNexMobile()
+        Function getFinishedButNotDownloadedSurvey(ByVal moverCompanyID As Integer) As tblMoveManMobile()
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetTabletUploadedFiles", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
@@ -384,51 +384,51 @@ Namespace DrareNexMobileWebService
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function AuthenticateOfficeStaff(ByVal emailID As String, ByVal password As String, ByRef employeeName As String, ByRef returnMessage As String) As Object
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexUsersList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManUsersList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexUsersList() As tblDrareNexMobileEmployee()
+        Function GetMoveManUsersList() As tblMoveManMobileEmployee()
         
         ''' <summary>
         ''' value is declared As Object, so XmlSerializer writes it using its runtime type. Simple
         ''' types such as String, Integer, Boolean and Date serialize. A class the serializer was
         ''' not told about makes the call throw on the client, before anything is sent.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateForDrareNexUser", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateForMoveManUser", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateForDrareNexUser(ByVal employeeID As Integer, ByVal value As Object, ByVal categoryValue As String) As String
+        Function UpdateForMoveManUser(ByVal employeeID As Integer, ByVal value As Object, ByVal categoryValue As String) As String
         
         ''' <summary>
         ''' moverCompanyID is a String here but an Integer in most other operations, so the caller
         ''' converts it. employeeID and discontinue are value types and always travel with the
         ''' request.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertDrareNexUser", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertMoveManUser", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function InsertDrareNexUser(ByVal employeeID As Integer, ByVal moverCompanyID As String, ByVal emailID As String, ByVal password As String, ByVal discontinue As Boolean) As String
+        Function InsertMoveManUser(ByVal employeeID As Integer, ByVal moverCompanyID As String, ByVal emailID As String, ByVal password As String, ByVal discontinue As Boolean) As String
         
         ''' <summary>
         ''' The result is Nothing when the reply carries no employee, so test it before reading
         ''' members.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileEmployeeDetails", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileEmployeeDetails", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileEmployeeDetails(ByVal employeeId As Integer) As tblDrareNexMobileEmployee
+        Function GetMoveManMobileEmployeeDetails(ByVal employeeId As Integer) As tblMoveManMobileEmployee
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetPreferenceFileList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function GetPreferenceFileList(ByVal emailAddress As String) As String()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetSettingFileForNonDrareNexUser", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetSettingFileForNonMoveManUser", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetSettingFileForNonDrareNexUser(ByVal request As GetSettingFileForNonDrareNexUserRequest) As GetSettingFileForNonDrareNexUserResponse
+        Function GetSettingFileForNonMoveManUser(ByVal request As GetSettingFileForNonMoveManUserRequest) As GetSettingFileForNonMoveManUserResponse
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DownloadPreferenceFile", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function DownloadPreferenceFile(ByVal request As DownloadPreferenceFileRequest) As DownloadPreferenceFileResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileUpdatePassword", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileUpdatePassword", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileUpdatePassword(ByVal emailAddress As String, ByVal password As String) As String
+        Function MoveManMobileUpdatePassword(ByVal emailAddress As String, ByVal password As String) As String
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/CheckAppointmentExists", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
@@ -450,9 +450,9 @@ Namespace DrareNexMobileWebService
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function SendSurveyReportsViaEmail(ByVal toAddress As String, ByVal subject As String, ByVal bodyText As String, ByVal imageDataList() As ReportImages) As Boolean
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/CheckDrareNexMobileIDExists", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/CheckMoveManMobileIDExists", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function CheckDrareNexMobileIDExists(ByVal drareNexMobileID As Integer) As Boolean
+        Function CheckMoveManMobileIDExists(ByVal moveManMobileID As Integer) As Boolean
         
         ''' <summary>
         ''' The DataSet is written with its schema as well as its rows. Table and column names are
@@ -466,29 +466,29 @@ Namespace DrareNexMobileWebService
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function CheckAppointmentByAppIDAndMoverID(ByVal appointmentID As Integer, ByVal companyID As Integer) As Boolean
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileJobUpload", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileJobUpload", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileJobUpload(ByVal request As DrareNexMobileJobUploadRequest) As DrareNexMobileJobUploadResponse
+        Function MoveManMobileJobUpload(ByVal request As MoveManMobileJobUploadRequest) As MoveManMobileJobUploadResponse
         
         ''' <summary>
         ''' returnMessage is ByRef and is overwritten from the reply. When the result is Nothing, it
         ''' is the only information returned.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/AuthenticateDrareNexMobileJobEmployee", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/AuthenticateMoveManMobileJobEmployee", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function AuthenticateDrareNexMobileJobEmployee(ByVal moverCompanyID As Integer, ByVal password As String, ByRef returnMessage As String) As tblCustomClient
+        Function AuthenticateMoveManMobileJobEmployee(ByVal moverCompanyID As Integer, ByVal password As String, ByRef returnMessage As String) As tblCustomClient
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileJobDownLoadData", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileJobDownLoadData", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileJobDownLoadData(ByVal request As DrareNexMobileJobDownLoadDataRequest) As DrareNexMobileJobDownLoadDataResponse
+        Function MoveManMobileJobDownLoadData(ByVal request As MoveManMobileJobDownLoadDataRequest) As MoveManMobileJobDownLoadDataResponse
         
         ''' <summary>
         ''' jobDate is a value type and is always sent. An unset Date goes as its default minimum
         ''' value, not as an absent element. Its Kind decides whether an offset is written.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/DrareNexMobileMoverJobDataDownloadSuccess", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/MoveManMobileMoverJobDataDownloadSuccess", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function DrareNexMobileMoverJobDataDownloadSuccess(ByVal moverCompanyID As Integer, ByVal jobDate As Date) As Boolean
+        Function MoveManMobileMoverJobDataDownloadSuccess(ByVal moverCompanyID As Integer, ByVal jobDate As Date) As Boolean
         
         ''' <summary>
         ''' All four time parameters are Date values, so each is always sent. One left unset goes as
@@ -497,16 +497,16 @@ Namespace DrareNexMobileWebService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateTabletJobData", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateTabletJobData(ByVal moverCompanyID As Integer, ByVal jobID As Integer, ByVal shippingContainerNo As String, ByVal containerSealNo As String, ByVal numberPieces As Integer, ByVal numberCases As Integer, ByVal jobDateID As Integer, ByVal timeDepot As Date, ByVal timeStart As Date, ByVal timeFinish As Date, ByVal timeFinishDepot As Date, ByVal clientFeedback As String, ByVal list() As tblCustomMaterial, ByVal vehicleListData() As tblDrareNexMobileJobVehicleLog, ByVal damageItemList() As tblCustomDrareNexMobileJobDamge, ByVal jobNotes As String, ByVal jobQuestion() As tblCustomJobQuestion) As Boolean
+        Function UpdateTabletJobData(ByVal moverCompanyID As Integer, ByVal jobID As Integer, ByVal shippingContainerNo As String, ByVal containerSealNo As String, ByVal numberPieces As Integer, ByVal numberCases As Integer, ByVal jobDateID As Integer, ByVal timeDepot As Date, ByVal timeStart As Date, ByVal timeFinish As Date, ByVal timeFinishDepot As Date, ByVal clientFeedback As String, ByVal list() As tblCustomMaterial, ByVal vehicleListData() As tblMoveManMobileJobVehicleLog, ByVal damageItemList() As tblCustomMoveManMobileJobDamge, ByVal jobNotes As String, ByVal jobQuestion() As tblCustomJobQuestion) As Boolean
         
         ''' <summary>
         ''' For operations taking plain arguments, each parameter name becomes the element name in
         ''' the request body. Renaming a parameter such as moverCompnayID changes the message, and
         ''' the service no longer sees the value, even though the code still compiles.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateDrareNexMobileJobVehicleLog", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateMoveManMobileJobVehicleLog", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateDrareNexMobileJobVehicleLog(ByVal moverCompnayID As Integer, ByVal vehicleID As Integer, ByVal description As String, ByVal logDate As Date, ByVal employeeID As Integer, ByVal logEmployeeID As Integer, ByVal vehiclePriorityID As Integer, ByVal notes As String) As Boolean
+        Function UpdateMoveManMobileJobVehicleLog(ByVal moverCompnayID As Integer, ByVal vehicleID As Integer, ByVal description As String, ByVal logDate As Date, ByVal employeeID As Integer, ByVal logEmployeeID As Integer, ByVal vehiclePriorityID As Integer, ByVal notes As String) As Boolean
         
         ''' <summary>
         ''' All addresses and images go in one message, so large image data can reach the binding's
@@ -520,21 +520,21 @@ Namespace DrareNexMobileWebService
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function SendEmailWithJobSigoffData(ByVal jobID As String, ByVal jobRefID As String, ByVal jobDate As String, ByVal jobDateNotes As String, ByVal startTime As String, ByVal finishTime As String, ByVal speciaInstruction As String, ByVal fromEmailID As String, ByVal listToID() As String, ByVal damageSignature As String, ByVal collectionSignature As String, ByVal deliverySignature As String, ByVal foremanSignature As String, ByVal collectionDeclarationMessage As String, ByVal deliveryDeclarationMessage As String, ByVal damageDeclarationMessage As String, ByVal foremanDeclarationSignature As String, ByVal jobNotes As String) As Boolean
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertDrareNexMobileJobDamage", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertMoveManMobileJobDamage", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function InsertDrareNexMobileJobDamage(ByVal request As InsertDrareNexMobileJobDamageRequest) As InsertDrareNexMobileJobDamageResponse
+        Function InsertMoveManMobileJobDamage(ByVal request As InsertMoveManMobileJobDamageRequest) As InsertMoveManMobileJobDamageResponse
         
         ''' <summary>
         ''' moverCompnayID is also the request element name, so it keeps this spelling. The array is
         ''' serialized element by element, so message size grows with the number of damage items.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertAllDrareNexMobileJobDamage", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/InsertAllMoveManMobileJobDamage", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function InsertAllDrareNexMobileJobDamage(ByVal moverCompnayID As Integer, ByVal jobDateID As Integer, ByVal list() As tblCustomDrareNexMobileJobDamge) As Boolean
+        Function InsertAllMoveManMobileJobDamage(ByVal moverCompnayID As Integer, ByVal jobDateID As Integer, ByVal list() As tblCustomMoveManMobileJobDamge) As Boolean
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/SendEmailWithJobDamageItem", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function SendEmailWithJobDamageItem(ByVal fromAddress As String, ByVal toAddress As String, ByVal jobRefID As String, ByVal jobDate As String, ByVal clientName As String, ByVal drareNexMobileJobDamage() As tblCustomDrareNexMobileJobDamge) As Boolean
+        Function SendEmailWithJobDamageItem(ByVal fromAddress As String, ByVal toAddress As String, ByVal jobRefID As String, ByVal jobDate As String, ByVal clientName As String, ByVal moveManMobileJobDamage() As tblCustomMoveManMobileJobDamge) As Boolean
         
         ''' <summary>
         ''' The whole list goes in one request, so message size grows with the number of log
@@ -542,7 +542,7 @@ Namespace DrareNexMobileWebService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateAllVehicleLog", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateAllVehicleLog(ByVal list() As tblDrareNexMobileJobVehicleLog) As Boolean
+        Function UpdateAllVehicleLog(ByVal list() As tblMoveManMobileJobVehicleLog) As Boolean
         
         ''' <summary>
         ''' moverCompnayID keeps this spelling because it is also the request element name. The
@@ -564,13 +564,13 @@ Namespace DrareNexMobileWebService
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function GetCheckListData(ByVal request As GetCheckListDataRequest) As GetCheckListDataResponse
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobCheckListDefault", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobCheckListDefault", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobCheckListDefault(ByVal moverID As Integer, ByVal jobRefID As String) As tblDrareNexMobileJobCheckListDefault()
+        Function GetMoveManMobileJobCheckListDefault(ByVal moverID As Integer, ByVal jobRefID As String) As tblMoveManMobileJobCheckListDefault()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobCheckList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobCheckList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobCheckList(ByVal moverID As Integer, ByVal jobRefID As String) As tblDrareNexMobileJobCheckList()
+        Function GetMoveManMobileJobCheckList(ByVal moverID As Integer, ByVal jobRefID As String) As tblMoveManMobileJobCheckList()
         
         ''' <summary>
         ''' moverCompnayID keeps this spelling because it is also the request element name. id and
@@ -582,11 +582,11 @@ Namespace DrareNexMobileWebService
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetJobCheckList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetJobCheckList() As tblDrareNexMobileJobCheckList()
+        Function GetJobCheckList() As tblMoveManMobileJobCheckList()
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDistinctMoverAndJobRefID", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDistinctMoverAndJobRefID() As tblCustomDrareNexMobileJobCheckList()
+        Function GetDistinctMoverAndJobRefID() As tblCustomMoveManMobileJobCheckList()
         
         ''' <summary>
         ''' This is a Sub, but it is not marked one-way, so the call still blocks until the reply
@@ -594,7 +594,7 @@ Namespace DrareNexMobileWebService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateJobCheckListDetail", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Sub UpdateJobCheckListDetail(ByVal checkListDetail() As tblDrareNexMobileJobCheckListDetail)
+        Sub UpdateJobCheckListDetail(ByVal checkListDetail() As tblMoveManMobileJobCheckListDetail)
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetAssignedPeople", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
@@ -607,32 +607,32 @@ Namespace DrareNexMobileWebService
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
         Function GetMismacthedQuantity() As vwMismatchedQuantity()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobList(ByVal moverCompanyID As Integer) As tblDrareNexMobileJob()
+        Function GetMoveManMobileJobList(ByVal moverCompanyID As Integer) As tblMoveManMobileJob()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobVehicleLog", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobVehicleLog", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobVehicleLog(ByVal moverCompanyID As Integer) As tblDrareNexMobileJobVehicleLog()
+        Function GetMoveManMobileJobVehicleLog(ByVal moverCompanyID As Integer) As tblMoveManMobileJobVehicleLog()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobDateMaterialList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobDateMaterialList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobDateMaterialList(ByVal moverCompanyID As Integer) As tblDrareNexMobileJobDateMaterial()
+        Function GetMoveManMobileJobDateMaterialList(ByVal moverCompanyID As Integer) As tblMoveManMobileJobDateMaterial()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobQuestions", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobQuestions", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobQuestions(ByVal moverCompanyID As Integer) As tblDrareNexMobileJobQualityControl()
+        Function GetMoveManMobileJobQuestions(ByVal moverCompanyID As Integer) As tblMoveManMobileJobQualityControl()
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetDrareNexMobileJobDateList", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetMoveManMobileJobDateList", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function GetDrareNexMobileJobDateList(ByVal moverCompanyID As Integer) As tblDrareNexMobileJobDate()
+        Function GetMoveManMobileJobDateList(ByVal moverCompanyID As Integer) As tblMoveManMobileJobDate()
         
         ''' <summary>
         ''' tableName is sent as free text, and id is always sent as an Integer.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateDownloadSuccessToDrareNex", ReplyAction:="*"),  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateDownloadSuccessToMoveMan", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateDownloadSuccessToDrareNex(ByVal id As Integer, ByVal tableName As String) As Boolean
+        Function UpdateDownloadSuccessToMoveMan(ByVal id As Integer, ByVal tableName As String) As Boolean
         
         ''' <summary>
         ''' appointmentDate is always sent, and its Kind decides whether an offset is written with
@@ -648,7 +648,7 @@ Namespace DrareNexMobileWebService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateTabletDownloadedDate", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateTabletDownloadedDate(ByVal drareNexMobileID As Integer, ByVal moverCompanyID As Integer, ByVal returnMessage As String) As String
+        Function UpdateTabletDownloadedDate(ByVal moveManMobileID As Integer, ByVal moverCompanyID As Integer, ByVal returnMessage As String) As String
         
         ''' <summary>
         ''' As with UpdateTabletDownloadedDate, returnMessage is input only; read the String result
@@ -656,7 +656,7 @@ Namespace DrareNexMobileWebService
         ''' </summary>
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/UpdateMoverDownloadDate", ReplyAction:="*"),  _
          System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults:=true)>  _
-        Function UpdateMoverDownloadDate(ByVal drareNexMobileID As Integer, ByVal moverCompanyID As Integer, ByVal returnMessage As String) As String
+        Function UpdateMoverDownloadDate(ByVal moveManMobileID As Integer, ByVal moverCompanyID As Integer, ByVal returnMessage As String) As String
         
         ''' <summary>
         ''' This operation takes one file name, unlike RenameSurveyDataFile, which takes an array.

@@ -4,7 +4,7 @@ Imports System.IO
 Imports Ionic.Zip
 Imports log4net
 Imports System.Xml
-Imports JalsaTor.MoveManMobileWebService
+Imports TeldaNex.MoveManMobileWebService
 
 Namespace MoveManJobs
 Public Class MoveManMobileJobs
