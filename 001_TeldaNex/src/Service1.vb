@@ -27,8 +27,8 @@ Public Class Service1
     Dim odbcTransaction As OdbcTransaction = Nothing
     Private components As System.ComponentModel.IContainer
 
-    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As Integer, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
-    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As Integer) As Short
+    Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
+    Private Declare Function SQLAllocEnv Lib "ODBC32.DLL" (ByRef env As IntPtr) As Short
     Private Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Integer, ByVal ByValfRequest As Integer, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Integer
 
     Private Shared ReadOnly log As log4net.ILog = log4net.LogManager.GetLogger(GetType(Service1))
@@ -71,7 +71,7 @@ Public Class Service1
             Dim dsn As String
             Dim desc As String
             Dim sdsn, sdesc As Short
-            Dim henv As Integer
+            Dim henv As IntPtr
 
             ' Retrieve all DSNs and descriptions
             If SQLAllocEnv(henv) <> -1 Then
@@ -1090,7 +1090,7 @@ Public Class Service1
                 odbcCommand = New OdbcCommand(insertSQL, odbcConnection)
                 odbcCommand.Parameters.Add("@inventory", OdbcType.Bit)
                 '' If Inventory is empty, then set it as false.
-                If tblSurvey.Descendants("Inventory") Is Nothing AndAlso String.IsNullOrEmpty(tblSurvey.Descendants("Inventory").Value()) Then
+                If tblSurvey.Descendants("Inventory") Is Nothing OrElse String.IsNullOrEmpty(tblSurvey.Descendants("Inventory").Value()) Then
                     odbcCommand.Parameters.Item("@inventory").Value = 0
                 Else
                     If tblSurvey.Descendants("Inventory").Value() = "0" Then

@@ -446,7 +446,7 @@ Partial Public Class Main
                                       " @Mobile,@Fax,@Email,@DirectionNotes,@BuildingType,@Access,@Parking,@PortCode,@DCompanyName,@DTitle,@DFirstname,@DSurname,@DPosition,@DAddress1,@DAddress2,@DAddress3,@DAddress4," & _
                                       " @DPostcode,@DCountryID,@DZone,@DTelephone,@DMobile,@DFax,@DEmail,@DDirectionNotes,@DBuildingType,@DAccess,@DParking,@DPortCode,@DefaultTaxCode); SELECT SCOPE_IDENTITY();"
 
-                cmdSrRm.CommandText = SaveSurveyQuestion
+                cmdSrRm = New SqlClient.SqlCommand(SaveSurveyQuestion, sqlConnection)
 
                 ' Every imported quote gets QuoteTypeID 0.
                 cmdSrRm.Parameters.AddWithValue("@QuoteTypeID", 0)

@@ -449,7 +449,7 @@ Public Class MoveManMobileJobs
             zipfile.Save(Main.DirectoryPath & "\" & zipFilePath)
 
             fs = New FileStream(Main.DirectoryPath & "\" & zipFilePath, FileMode.Open, FileAccess.Read)
-            ReDim data(CInt(fs.Length))
+            ReDim data(CInt(fs.Length - 1))
             fs.Read(data, 0, fs.Length)
             fs.Flush()
             fs.Dispose()
