@@ -5,6 +5,21 @@
 -- Column names and types follow the LINQ entity classes (tbl*.vb, DataClasses1.vb, SurveyDB.vb)
 -- where one exists, otherwise the SQL texts, bound parameters and the survey XML import.
 -- No data rows: the jobs' tests insert their own.
+--
+-- Conventions: each table's key column is int IDENTITY(1,1) NOT NULL PRIMARY KEY; upsize_ts is a
+-- timestamp (rowversion) and rowguid a uniqueidentifier NOT NULL DEFAULT NEWID(), as in every
+-- upsized table; bit columns default to 0 (Access Yes/No fields upsize so), as does
+-- tblJob.JobTypeID (the job queries take type 0 as the ordinary job); the rest is nullable
+-- except where the LINQ entity says NOT NULL.
+--
+-- Views and function, as the crew job query (tblJobData) uses them:
+--   qryClientNameList      one row per tblClient: ClientID, RemovalCompanyName (CompanyName),
+--                          ClientName ("Title Firstname Surname"), ClientNameCorp (ClientName plus
+--                          " (InvCompanyName)" when there is one), CompanyOrSurname (CompanyName,
+--                          else Surname).
+--   qryEmployeeNameListAll every tblEmployee, discontinued ones included: EmployeeID,
+--                          EmployeeName ("Firstname Surname").
+--   dbo.ShortAddress       one-line address: the non-empty parts of the five joined by ", ".
 
 CREATE TABLE tblAppointmentDiary (
     ID             int IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -485,8 +500,8 @@ GO
 
 CREATE TABLE tblSurveyModeTranslation (
     SurveyModeTranslationID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    SurveyLanguageID        int not null,
-    SurveyModeID            int not null,
+    SurveyLanguageID        int NOT NULL,
+    SurveyModeID            int NOT NULL,
     ModeTranslation         nvarchar(50),
     upsize_ts               timestamp,
     rowguid                 uniqueidentifier NOT NULL DEFAULT NEWID()
@@ -503,8 +518,8 @@ GO
 
 CREATE TABLE tblSurveyPackTypeTranslation (
     SurveyPackTypeTranslationID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    SurveyLanguageID            int not null,
-    SurveyPackTypeID            int not null,
+    SurveyLanguageID            int NOT NULL,
+    SurveyPackTypeID            int NOT NULL,
     PackTypeTranslation         nvarchar(50),
     upsize_ts                   timestamp,
     rowguid                     uniqueidentifier NOT NULL DEFAULT NEWID()
@@ -591,8 +606,8 @@ GO
 
 CREATE TABLE tblSurveyRoomTypeTranslation (
     SurveyRoomTypeTranslationID int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    SurveyLanguageID            int not null,
-    SurveyRoomTypeID            int not null,
+    SurveyLanguageID            int NOT NULL,
+    SurveyRoomTypeID            int NOT NULL,
     SurveyRoomTypeTranslation   nvarchar(50),
     upsize_ts                   timestamp,
     rowguid                     uniqueidentifier NOT NULL DEFAULT NEWID()
@@ -688,7 +703,7 @@ GO
 
 CREATE TABLE tblTitle (
     TitleID   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    Title     nvarchar(15) not null,
+    Title     nvarchar(15) NOT NULL,
     upsize_ts timestamp,
     rowguid   uniqueidentifier NOT NULL DEFAULT NEWID()
 )
@@ -1040,7 +1055,7 @@ GO
 CREATE TABLE tblJob (
     JobID                 int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     JobRefID              nvarchar(50),
-    JobTypeID             int,
+    JobTypeID             int DEFAULT 0,
     ClientID              int,
     DepartmentID          int,
     EmployeeID            int,
@@ -1059,6 +1074,7 @@ CREATE TABLE tblJob (
     Address3              nvarchar(50),
     Address4              nvarchar(50),
     Postcode              nvarchar(8),
+    CountryID             int,
     Zone                  nvarchar(50),
     Telephone             nvarchar(30),
     Mobile                nvarchar(30),
@@ -1068,7 +1084,6 @@ CREATE TABLE tblJob (
     BuildingType          nvarchar(50),
     Access                nvarchar(50),
     Parking               nvarchar(50),
-    CountryID             int,
     DCompanyName          nvarchar(50),
     DTitle                nvarchar(15),
     DFirstname            nvarchar(50),
@@ -1187,7 +1202,6 @@ CREATE TABLE tblQualityControlQuestionTypeAnswer (
 )
 GO
 
--- One row per client with the name forms the crew job list shows (JobName = CompanyOrSurname).
 CREATE VIEW qryClientNameList AS
 SELECT ClientID,
     CompanyName AS RemovalCompanyName,
@@ -1198,14 +1212,12 @@ SELECT ClientID,
 FROM tblClient
 GO
 
--- Every employee, discontinued ones included, with "Firstname Surname".
 CREATE VIEW qryEmployeeNameListAll AS
 SELECT EmployeeID,
     LTRIM(RTRIM(ISNULL(Firstname, '') + ' ' + ISNULL(Surname, ''))) AS EmployeeName
 FROM tblEmployee
 GO
 
--- One-line address: the non-empty parts joined by ", ".
 CREATE FUNCTION dbo.ShortAddress(@Address1 nvarchar(50), @Address2 nvarchar(50), @Address3 nvarchar(50), @Address4 nvarchar(50), @Postcode nvarchar(50))
 RETURNS nvarchar(255)
 AS
