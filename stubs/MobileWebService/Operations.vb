@@ -107,7 +107,7 @@ Namespace MobileWebService
                 appointment.Add(New XElement("tabletVersion", If(Text(w, "tabletVersion"), "")),
                                 New XElement("linkerVersion", If(Text(w, "linkerVersion"), "")))
             End If
-            Using writer = XmlWriter.Create(AppointmentFile(mover, id), New XmlWriterSettings With {.Indent = True, .NewLineHandling = NewLineHandling.Entitize})
+            Using writer = XmlWriter.Create(AppointmentFile(mover, id), New XmlWriterSettings With {.Indent = True, .NewLineHandling = NewLineHandling.Entitize, .Encoding = New Text.UTF8Encoding(False)})
                 appointment.Save(writer)
             End Using
             Return zipName
@@ -146,13 +146,13 @@ Namespace MobileWebService
             Dim deleted As New List(Of Integer)
             Dim folder = Path.Combine(MoverFolder(mover), "appointments")
             If Not Directory.Exists(folder) Then Return deleted.ToArray()
-            For Each appointmentFile In Directory.GetFiles(folder, "*.xml")
-                Dim stored = XElement.Load(appointmentFile)
+            For Each storedFile In Directory.GetFiles(folder, "*.xml")
+                Dim stored = XElement.Load(storedFile)
                 Dim id = stored.Element("appointmentID").Value
                 If String.CompareOrdinal(Wall(stored.Element("appointmentDate").Value).Substring(0, 10), fromDay) >= 0 AndAlso Not keep.Contains(id) Then
                     Dim zipName = stored.Element("uploadedFile").Value
                     If zipName <> "" Then File.Delete(Path.Combine(folder, zipName))
-                    File.Delete(appointmentFile)
+                    File.Delete(storedFile)
                     deleted.Add(Integer.Parse(id))
                 End If
             Next
