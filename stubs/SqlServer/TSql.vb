@@ -284,26 +284,29 @@ Public Class TSql
         Dim parts As New List(Of String)
         For Each item In items
             If item.Count = 0 Then Continue For
-            Dim alias As String = Nothing
+            Dim aliasName As String = Nothing
             Dim expr = item
             Dim last = item(item.Count - 1)
             If item.Count >= 2 AndAlso last.T IsNot Nothing AndAlso (last.T.Kind = "i"c OrElse last.T.Kind = "s"c) AndAlso Not Keywords.Contains(last.T.Text) OrElse
                item.Count >= 2 AndAlso last.T IsNot Nothing AndAlso last.T.Quoted Then
                 Dim before = item(item.Count - 2)
                 If before.T IsNot Nothing AndAlso before.T.IsWord("AS") Then
-                    alias = last.T.Text : expr = item.GetRange(0, item.Count - 2)
+                    aliasName = last.T.Text : expr = item.GetRange(0, item.Count - 2)
                 ElseIf before.T Is Nothing OrElse before.T.Kind <> "o"c Then
-                    alias = last.T.Text : expr = item.GetRange(0, item.Count - 1)
+                    aliasName = last.T.Text : expr = item.GetRange(0, item.Count - 1)
                 End If
-                If alias IsNot Nothing AndAlso last.T.Kind = "s"c Then alias = alias.Trim("'"c)
+                If aliasName IsNot Nothing AndAlso last.T.Kind = "s"c Then aliasName = aliasName.Trim("'"c)
             End If
-            Dim isColumn = ColumnRef(expr) IsNot Nothing OrElse (expr.Count >= 1 AndAlso expr(expr.Count - 1).T IsNot Nothing AndAlso expr(expr.Count - 1).T.IsOp("*"))
+            Dim col = ColumnRef(expr)
+            Dim isStar = expr.Count >= 1 AndAlso expr(expr.Count - 1).T IsNot Nothing AndAlso expr(expr.Count - 1).T.IsOp("*")
             Dim text = Render(expr)
-            If alias Is Nothing AndAlso Not isColumn Then Counter += 1 : alias = "~" & Counter
-            If alias IsNot Nothing Then
+            ' SQL Server names a column as the query writes it, an expression without alias not at all
+            If aliasName Is Nothing AndAlso col IsNot Nothing Then aliasName = col(col.Count - 1)
+            If aliasName Is Nothing AndAlso Not isStar Then Counter += 1 : aliasName = "~" & Counter
+            If aliasName IsNot Nothing Then
                 Dim hint = TypeHint(expr)
-                If hint IsNot Nothing Then st.Hints(alias) = hint
-                text &= " AS [" & alias & "]"
+                If hint IsNot Nothing Then st.Hints(aliasName) = hint
+                text &= " AS [" & aliasName & "]"
             End If
             parts.Add(text)
         Next
@@ -463,7 +466,7 @@ Public Class TSql
                     items.Add(New Item With {.Text = t.Text, .Primary = True})
                 Case "v"c
                     Dim v = t.Text.ToUpperInvariant()
-                    items.Add(New Item With {.Text = If(v = "@@IDENTITY", "tsql_identity()", If(v = "@@ROWCOUNT", "changes()", If(v = "@@TRANCOUNT", "tsql_trancount()", "NULL"))), .Primary = True})
+                    items.Add(New Item With {.Text = If(v = "@@IDENTITY", "nullif(last_insert_rowid(), 0)", If(v = "@@ROWCOUNT", "changes()", If(v = "@@TRANCOUNT", "tsql_trancount()", "NULL"))), .Primary = True})
                 Case Else
                     items.Add(New Item With {.Text = t.Render(), .Tok = t, .Primary = t.Kind = "i"c AndAlso t.IsWord("NULL")})
             End Select
@@ -546,7 +549,7 @@ Public Class TSql
             Case "CHARINDEX" : Return "tsql_charindex(" & r(0) & ", " & r(1) & ", " & If(a.Count > 2, r(2), "0") & ")"
             Case "SUBSTRING" : Return "tsql_substring(" & r(0) & ", " & r(1) & ", " & r(2) & ")"
             Case "GETDATE", "CURRENT_TIMESTAMP" : Return "tsql_getdate()"
-            Case "SCOPE_IDENTITY" : Return "tsql_identity()"
+            Case "SCOPE_IDENTITY" : Return "nullif(last_insert_rowid(), 0)"
             Case "NEWID" : Return "tsql_newid()"
             Case "CONVERT"
                 Dim ty = a(0)(0).T.Text
