@@ -3,7 +3,7 @@
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 export RUN_DIR="$ROOT/.run/tests"
 # Fresh stand-ins with empty data for each run.
-for n in SqlServer MobileWebService; do [ -f "$RUN_DIR/$n.pid" ] && kill "$(cat "$RUN_DIR/$n.pid")" 2>/dev/null; done
+pkill -f "stubs/(SqlServer|MobileWebService)" 2>/dev/null && sleep 1
 rm -rf "$RUN_DIR"
 . "$ROOT/scripts/setup.sh"
 set +e

@@ -86,8 +86,9 @@ Public Class Service1
                     log.Info(String.Format("DSN name : {0} ", dsn))
                     If dsn.Length >= 10 AndAlso dsn.Substring(0, 10) = "MoveManSQL" Then
                         log.Info(String.Format("Found DSN : {0} ", dsn))
-                        ' Establish ODBC Connection
-                        odbcConnection = New OdbcConnection("DSN=" + dsn)
+                        ' Establish ODBC Connection. FreeTDS takes the SQL login only from the connection string, and the
+                        ' DSN name goes last because SQLDataSources leaves a NUL after it.
+                        odbcConnection = New OdbcConnection("UID=" & My.Settings.SQLUser & ";PWD=" & My.Settings.SQLPassword & ";DSN=" + dsn)
                         ' Open ODBC Connection
                         Try
                             log.Info(String.Format("Trying to connect to DSN : ", dsn))
