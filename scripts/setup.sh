@@ -34,7 +34,8 @@ export SQL_DATA="$RUN_DIR/sql-data" WS_DATA="$RUN_DIR/ws-data"
 listening() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 start_stub() { # name port data
   if ! listening "$2"; then
-    (cd "$ROOT" && nohup dotnet run --no-build --project "stubs/$1" -- --port "$2" --data "$3" > "$RUN_DIR/$1.out" 2>&1 & echo $! > "$RUN_DIR/$1.pid")
+    nohup dotnet run --no-build --project "$ROOT/stubs/$1" -- --port "$2" --data "$3" > "$RUN_DIR/$1.out" 2>&1 &
+    echo $! > "$RUN_DIR/$1.pid"
     for _ in $(seq 1 60); do listening "$2" && break; sleep 0.5; done
     listening "$2" || { cat "$RUN_DIR/$1.out"; echo "$1 stand-in did not start" >&2; exit 1; }
   fi
@@ -45,5 +46,9 @@ start_stub MobileWebService 8095 "$WS_DATA"
 
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:77
-  [ -e /tmp/.X11-unix/X77 ] || { Xvfb :77 -screen 0 1024x768x24 >/dev/null 2>&1 & sleep 1; }
+  if ! kill -0 "$(tr -d ' ' < /tmp/.X77-lock 2>/dev/null)" 2>/dev/null; then
+    rm -f /tmp/.X77-lock /tmp/.X11-unix/X77
+    Xvfb :77 -screen 0 1024x768x24 >/dev/null 2>&1 &
+    sleep 1
+  fi
 fi

@@ -1,7 +1,7 @@
-Imports System.Data.Odbc
+Imports System.Data.Common
 
 ''' <summary>
-''' Helpers shared by the service's job classes.
+''' Helpers shared by the job classes of the service and of the program.
 ''' </summary>
 Public Class CommonClass
 
@@ -9,11 +9,12 @@ Public Class CommonClass
     ''' Reads the mover company id (tblPreferences.ClientID) as Service1.GetMoverCompanyID does; 0 when none.
     ''' Opens the connection if it is closed.
     ''' </summary>
-    Public Shared Function GetMoverCompanyID(ByVal connection As OdbcConnection) As Integer
+    Public Shared Function GetMoverCompanyID(ByVal connection As DbConnection) As Integer
         If connection.State = ConnectionState.Closed Then
             connection.Open()
         End If
-        Using command As New OdbcCommand("SELECT TOP 1 ClientID FROM tblPreferences WHERE ClientID <> 0", connection)
+        Using command As DbCommand = connection.CreateCommand()
+            command.CommandText = "SELECT TOP 1 ClientID FROM tblPreferences WHERE ClientID <> 0"
             Dim value As Object = command.ExecuteScalar()
             If value Is Nothing OrElse IsDBNull(value) Then
                 Return 0
