@@ -82,7 +82,7 @@ Public Class Schema
             Dim hasIdentity = toks.Any(Function(t) t.IsWord("IDENTITY"))
             Dim rowversion As String = Nothing
             Dim items = nodes.Last().Kids
-            For Each def In SplitTop(items)
+            For Each def In TSql.SplitCommas(items).Where(Function(x) x.Count > 0)
                 Dim first = def(0).T
                 If first.IsWord("CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK") Then Continue For
                 Dim ty = Normalize(def(1).T.Text)
@@ -111,7 +111,7 @@ Public Class Schema
             r.Add("CREATE VIEW [" & name & "] AS " & rw.Rewrite(toks.GetRange(a + 1, toks.Count - a - 1)).Sql)
         ElseIf kind = "FUNCTION" Then
             Dim nodes = TSql.Tree(toks.GetRange(nameAt + 1, toks.Count - nameAt - 1))
-            Dim params = SplitTop(nodes(0).Kids).Select(Function(p) p(0).T.Text.ToLowerInvariant()).ToList()
+            Dim params = TSql.SplitCommas(nodes(0).Kids).Where(Function(x) x.Count > 0).Select(Function(p) p(0).T.Text.ToLowerInvariant()).ToList()
             Dim ret = toks.FindIndex(Function(t) t.IsWord("RETURN"))
             Dim endAt = toks.FindLastIndex(Function(t) t.IsWord("END"))
             Dim body = New List(Of Tok) From {New Tok("i"c, "SELECT")}
@@ -119,14 +119,6 @@ Public Class Schema
             Funcs.Add((name, params, rw.Rewrite(body).Sql))
         End If
         Return r
-    End Function
-
-    Private Shared Function SplitTop(nodes As List(Of Node)) As List(Of List(Of Node))
-        Dim r As New List(Of List(Of Node)) From {New List(Of Node)}
-        For Each nd In nodes
-            If nd.T IsNot Nothing AndAlso nd.T.IsOp(",") Then r.Add(New List(Of Node)) Else r(r.Count - 1).Add(nd)
-        Next
-        Return r.Where(Function(x) x.Count > 0).ToList()
     End Function
 
     Private Function DefaultExpr(def As List(Of Node), i As Integer, rw As TSql) As String

@@ -263,7 +263,7 @@ Public Class TSql
         Return cur
     End Function
 
-    Private Shared Function SplitCommas(nodes As List(Of Node)) As List(Of List(Of Node))
+    Friend Shared Function SplitCommas(nodes As List(Of Node)) As List(Of List(Of Node))
         Dim r As New List(Of List(Of Node)) From {New List(Of Node)}
         For Each nd In nodes
             If nd.T IsNot Nothing AndAlso nd.T.IsOp(",") Then r.Add(New List(Of Node)) Else r(r.Count - 1).Add(nd)
