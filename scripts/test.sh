@@ -2,8 +2,11 @@
 # Builds everything and runs all tests under Mono against fresh stand-ins; ends with "N passed, N failed".
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 export RUN_DIR="$ROOT/.run/tests"
-# Fresh stand-ins with empty data for each run.
-pkill -f "stubs/(SqlServer|MobileWebService)" 2>/dev/null && sleep 1
+# Fresh stand-ins with empty data for each run: stop those that a start command or an earlier run recorded.
+for f in "$ROOT"/.run/*.pid "$RUN_DIR"/*.pid; do
+  [ -f "$f" ] && kill "$(cat "$f")" 2>/dev/null && sleep 1
+  rm -f "$f"
+done
 rm -rf "$RUN_DIR"
 . "$ROOT/scripts/setup.sh"
 set +e
