@@ -69,6 +69,7 @@ Public Class MoveManMobileJobs
                     ' The date is formatted as yyyy-MM-dd so it matches the parameter text used by
                     ' the per-date queries and the file name.
                     Dim byteArray() As Byte = GetMoveManMobileJobsXmlData(Convert.ToDateTime(row("JobDate")).ToString("yyyy-MM-dd"))
+                    If byteArray Is Nothing Then Continue For
 
                     Dim returnMessage As String = service.MoveManMobileJobUpload(moverCompanyID, row("JobDate"), byteArray, ".zip")
 
@@ -164,6 +165,7 @@ Public Class MoveManMobileJobs
 
                     Catch ex As Exception
 
+                        If odbcCmd IsNot Nothing Then odbcCmd.Dispose()
                         log.Info(String.Format("Error while updating tblJob. Error details : {0}", ex.Message))
 
                         EventLog.WriteEntry("MoveMan Mobile Linker", "Error while updating tblJob. Error details : " & ex.Message, EventLogEntryType.Error)
@@ -225,6 +227,7 @@ Public Class MoveManMobileJobs
 
                     Catch ex As Exception
 
+                        If odbcCmd IsNot Nothing Then odbcCmd.Dispose()
                         log.Info(String.Format("Error while updating tblMoveManMobileJobDate. Error details : {0}", ex.Message))
 
                         EventLog.WriteEntry("MoveMan Mobile Linker", "Error while updating tblMoveManMobileJobDate. Error details : " & ex.Message, EventLogEntryType.Error)
@@ -271,6 +274,7 @@ Public Class MoveManMobileJobs
 
                     Catch ex As Exception
 
+                        If odbcCmd IsNot Nothing Then odbcCmd.Dispose()
                         log.Info(String.Format("Error while updating tblMoveManMobileJobDateMaterial. Error details : {0}", ex.Message))
 
                         EventLog.WriteEntry("MoveMan Mobile Linker", "Error while updating tblMoveManMobileJobDateMaterial. Error details : " & ex.Message, EventLogEntryType.Error)
@@ -320,6 +324,7 @@ Public Class MoveManMobileJobs
 
                     Catch ex As Exception
 
+                        If odbcCmd IsNot Nothing Then odbcCmd.Dispose()
                         log.Info(String.Format("Error while updating tblVehicleLog. Error details : {0}", ex.Message))
 
                         EventLog.WriteEntry("MoveMan Mobile Linker", "Error while updating tblVehicleLog. Error details : " & ex.Message, EventLogEntryType.Error)
@@ -359,6 +364,7 @@ Public Class MoveManMobileJobs
 
                     Catch ex As Exception
 
+                        If odbcCmd IsNot Nothing Then odbcCmd.Dispose()
                         log.Info(String.Format("Error while updating tblJobQualityControl. Error details : {0}", ex.Message))
 
                         EventLog.WriteEntry("MoveMan Mobile Linker", "Error while updating tblJobQualityControl. Error details : " & ex.Message, EventLogEntryType.Error)
@@ -517,7 +523,7 @@ Public Class MoveManMobileJobs
 
             log.Info(String.Format("Failed to get the data for : {0}. Error details : {1}", jobDate, ex.Message))
 
-            EventLog.WriteEntry("MoveMan Mobile Linker", "Failed to get the data for : " & jobDate, EventLogEntryType.SuccessAudit)
+            EventLog.WriteEntry("MoveMan Mobile Linker", "Failed to get the data for : " & jobDate, EventLogEntryType.Error)
             ' Any failed query returns Nothing for this date. The tables already filled are not
             ' sent.
             Return Nothing
@@ -581,7 +587,7 @@ Public Class MoveManMobileJobs
 
             log.Info(String.Format("Error occured while writing data into the Xml file. Error details : {0}", ex.Message))
 
-            EventLog.WriteEntry("MoveMan Mobile Linker", "Error occured while writing data into the Xml file. Error details : " & ex.Message, EventLogEntryType.SuccessAudit)
+            EventLog.WriteEntry("MoveMan Mobile Linker", "Error occured while writing data into the Xml file. Error details : " & ex.Message, EventLogEntryType.Error)
 
             Return Nothing
         End Try
@@ -628,7 +634,7 @@ Public Class MoveManMobileJobs
 
             log.Info(String.Format("Error occured while creating the zip file. Error details : {0}", ex.Message))
 
-            EventLog.WriteEntry("MoveMan Mobile Linker", "Error occured while creating the zip file. Error details : " & ex.Message, EventLogEntryType.SuccessAudit)
+            EventLog.WriteEntry("MoveMan Mobile Linker", "Error occured while creating the zip file. Error details : " & ex.Message, EventLogEntryType.Error)
             Return Nothing
 
         End Try
