@@ -94,7 +94,7 @@ Public Class tblClientAddress
 	''' the new key back into the object after SubmitChanges. Setting it by hand on a new row does
 	''' not change the stored key.
 	''' </summary>
-	<Column(Storage:="_ClientAddressID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=true, UpdateCheck:=UpdateCheck.Never)> _
+	<Column(Storage:="_ClientAddressID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true, UpdateCheck:=UpdateCheck.Never)> _
 	Public Property ClientAddressID() As Integer
 		Get
 			Return Me._ClientAddressID
