@@ -114,7 +114,7 @@ Partial Public Class tblCompany
     ''' This is an identity column: the server picks the value and LINQ to SQL leaves it out of
     ''' INSERT. AutoSync.OnInsert copies the new number back after the insert.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CompanyID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CompanyID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
     Public Property CompanyID() As Integer
         Get
             Return Me._CompanyID
