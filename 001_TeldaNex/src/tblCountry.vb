@@ -48,7 +48,7 @@ Public Class tblCountry
     ''' Identity key. It is never sent on insert and is copied back into the object once
     ''' SubmitChanges has inserted the row.
     ''' </summary>
-    <Column(Storage:="_CountryID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)> _
+    <Column(Storage:="_CountryID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)> _
     Public Property CountryID() As Integer
         Get
             Return Me._CountryID
