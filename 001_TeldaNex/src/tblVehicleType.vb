@@ -27,7 +27,7 @@ Public Class tblVehicleType
 	''' The server assigns this identity and it is read back after insert; a value set beforehand is
 	''' not stored.
 	''' </summary>
-	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_VehicleTypeID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=true, UpdateCheck:=UpdateCheck.Never)>  _
+	<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_VehicleTypeID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=true, IsDbGenerated:=true, UpdateCheck:=UpdateCheck.Never)>  _
 	Public Property VehicleTypeID() As Integer
 		Get
 			Return Me._VehicleTypeID
