@@ -22,20 +22,19 @@ Partial Public Class Main
             cmd.Connection = Me.sqlConnection
             reader = cmd.ExecuteReader()
 
-            ' On an empty table MAX still returns one row holding NULL, so HasRows is true and the
-            ' result is the DBNull text rather than "0"; the Else branch only covers a result with
-            ' no rows at all.
+            ' On an empty table MAX still returns one row holding NULL, so HasRows is true and that
+            ' NULL is mapped to "0" here; the Else branch only covers a result with no rows at all.
             If reader.HasRows Then
                 reader.Read()
-                roomId = reader.Item(0).ToString
+                roomId = If(reader.IsDBNull(0), "0", reader.Item(0).ToString)
             Else
                 roomId = 0
             End If
 
         Catch ex As Exception
-            ' Any failure, including a closed connection, is reported as "0", the same as having
-            ' no rows.
-            roomId = 0
+            ' Any failure, including a closed connection, is logged and passed on to the caller.
+            log.Error("GetLatestRoomID Error ", ex)
+            Throw
         Finally
             If reader IsNot Nothing Then reader.Close()
             reader = Nothing
