@@ -117,9 +117,8 @@ Partial Public Class Main
 #End Region
 
     ''' <summary>
-    ''' Deletes the folder, the files directly inside it, and the files of its immediate
-    ''' subfolders. A subfolder that itself contains folders makes Directory.Delete throw,
-    ''' because it is called without the recursive flag. Exceptions are not caught here, so a
+    ''' Deletes the folder, the files directly inside it, and each subfolder with all of its
+    ''' contents, working down the tree one level at a time. Exceptions are not caught here, so a
     ''' failure can leave the tree partly deleted. A path that does not exist is ignored.
     ''' </summary>
     Public Shared Sub DeleteFileFolder(ByVal directoryPath As String)
@@ -132,7 +131,7 @@ Partial Public Class Main
                     ' Files must be removed first because Directory.Delete(path) only succeeds
                     ' on an empty directory.
                     DeleteFile(folderName)
-                    Directory.Delete(folderName)
+                    DeleteFileFolder(folderName)
                 Next
             End If
             'delete the files
