@@ -480,9 +480,10 @@ Partial Public Class Main
                 xmlWriter.WriteEndElement()
             Next
         Catch ex As Exception
-            ' Errors are logged and swallowed here. CreateXml carries on with the next table and
-            ' still returns the archive.
+            ' Errors are logged here and passed on, so CreateXml stops and returns Nothing
+            ' instead of the archive.
             log.Error("Error occured inside WriteToXmlWriter ", ex)
+            Throw
         End Try
     End Sub
 #End Region
