@@ -7,7 +7,7 @@ Public Class AppointmentTests
     Private Const Mover As Integer = 7002
 
     ''' <summary>An appointment at 10:00 that many days ahead, for a new employee and a new client of that company.</summary>
-    Private Function NewAppointment(ByVal text As String, Optional ByVal company As String = "", Optional ByVal days As Integer = 1) As Integer
+    Friend Shared Function NewAppointment(ByVal text As String, Optional ByVal company As String = "", Optional ByVal days As Integer = 1) As Integer
         Dim day As Date = Date.Today.AddDays(days)
         Return Data.Insert("INSERT INTO tblAppointmentDiary(Date, StartTime, EndTime, Text, ClientID, EmployeeID) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
                            day, day.AddHours(10), day.AddHours(11), text, Data.NewClient("Diary", company), Data.NewEmployee())

@@ -16,14 +16,14 @@ Public Class StoppedServiceTests
         Data.UseMover(7005)
         Dim jobID As Integer = Data.Insert("INSERT INTO tblJob(JobRefID, JobTypeID, Cancelled) VALUES ('J-7005', 0, 0)")
         Data.Insert("INSERT INTO tblJobDate(JobID, JobDate, Cancelled) VALUES (@p0, @p1, 0)", jobID, Date.Today)
+        AppointmentTests.NewAppointment("Survey at 5 Hill Rd")
 
         Using ui As New Dialogs(), form = ui.OpenMain()
             StopService(form)
             StopService(form.GetType().GetField("moveManMobileJob", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
 
             form.cmdUploadSurveydata.PerformClick()
-            Assert.StartsWith("Error occured while uploading the appointments: ", ui.Messages(0))
-            Assert.Equal("No appointment found to upload.", ui.Messages.Last())
+            Assert.StartsWith("Error occured while uploading the appointments: ", Assert.Single(ui.Messages))
             ui.Messages.Clear()
             form.cmdDownloadfinishsurvey.PerformClick()
             Assert.StartsWith("An error occured downloading the surveys: ", Assert.Single(ui.Messages))

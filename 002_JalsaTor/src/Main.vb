@@ -144,7 +144,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Returns nonzero once any row was absent on the server, even when its survey data came back
     ''' empty. The Catch logs an exception and stops the loop, so rows after a failing one are not
-    ''' uploaded in that run. The value set so far is still returned.
+    ''' uploaded in that run. The exception is then passed on to the caller.
     ''' </summary>
     Private Function InsertAppointments() As Integer
         Dim uploadedAppointmentNumber As Integer
@@ -215,6 +215,7 @@ Partial Public Class Main
 
         Catch ex As Exception
             log.Info(String.Format("InsertAppointment - Error : {0}", ex.Message))
+            Throw
         Finally
             log.Info("===============InsertAppointment - End===============")
         End Try
