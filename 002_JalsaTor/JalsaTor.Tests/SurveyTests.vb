@@ -6,13 +6,15 @@ Public Class SurveyTests
 
     Private Const Mover As Integer = 7003
 
-    ''' <summary>Leaves a finished-survey zip, as a tablet does, on the server; returns its path.</summary>
-    Private Function PutSurvey(ByVal root As XElement) As String
+    ''' <summary>Leaves a finished-survey zip, as a tablet does, on the server, one entry a survey; returns its path.</summary>
+    Private Function PutSurvey(ParamArray roots() As XElement) As String
         Dim folder As String = Path.Combine(Data.UseMover(Mover), "surveys")
         Directory.CreateDirectory(folder)
         Dim zip As String = Path.Combine(folder, "Survey-" & Guid.NewGuid().ToString("N") & ".zip")
         Using archive As New Ionic.Zip.ZipFile()
-            archive.AddEntry("Survey.xml", root.ToString())
+            For i = 0 To roots.Length - 1
+                archive.AddEntry("Survey" & i & ".xml", roots(i).ToString())
+            Next
             archive.Save(zip)
         End Using
         Return zip
@@ -88,6 +90,17 @@ Public Class SurveyTests
 
         Assert.Equal(0, CInt(Data.Scalar("SELECT COUNT(*) FROM tblSurvey WHERE ClientID = @p0", clientID)))
         Assert.Equal(0, CInt(Data.Scalar("SELECT COUNT(*) FROM tblQuote WHERE ClientID = @p0", clientID)))
+        Assert.True(File.Exists(zip))
+    End Sub
+
+    <Fact>
+    Public Sub FileStaysOnTheServerWhenAnEarlierSurveyInItFails()
+        Dim broken As Integer = Data.NewClient("BrokenFirst"), good As Integer = Data.NewClient("GoodLast")
+        Dim zip As String = PutSurvey(New XElement("Root", Client(broken), Survey(broken), Quote(broken, "31/13/2026")),
+                                      New XElement("Root", Client(good), Survey(good)))
+
+        Assert.Equal({"Failed to import surveys."}, Download())
+
         Assert.True(File.Exists(zip))
     End Sub
 

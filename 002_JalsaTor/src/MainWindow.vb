@@ -241,6 +241,8 @@ Partial Public Class Main
                         stream.Close()
                         stream.Dispose()
                         zipFile = Ionic.Zip.ZipFile.Read(backupFileName)
+                        surveysImportedSuccessfull = False
+                        Dim entryImportFailed As Boolean = False
                         For Each fileName As Ionic.Zip.ZipEntry In zipFile.Entries
                             If Not IsPathInsideFolder(DirectoryPath, fileName.FileName) Then
                                 log.Warn(String.Format("Skipped zip entry outside the data folder : {0}", fileName.FileName))
@@ -252,17 +254,22 @@ Partial Public Class Main
                                 File.Delete(String.Concat(DirectoryPath, "\", fileName.FileName))
                             End If
                             fileName.Extract(DirectoryPath)
-                            ' Overwritten for each entry, so only the last entry decides whether
-                            ' the file is renamed on the server. The flag also carries over to
-                            ' later files, including files whose data came back empty.
-                            surveysImportedSuccessfull = SaveDataToDatabase(fileName.FileName)
+                            ' Every entry must import and at least one must be imported for the
+                            ' file to be renamed on the server. The flag still carries over to
+                            ' later files whose data came back empty.
+                            If SaveDataToDatabase(fileName.FileName) Then
+                                surveysImportedSuccessfull = True
+                            Else
+                                entryImportFailed = True
+                            End If
                         Next
+                        surveysImportedSuccessfull = surveysImportedSuccessfull AndAlso Not entryImportFailed
                         'Rename the data file
                         If surveysImportedSuccessfull Then
                             log.Info(String.Format("Data has imported successfully for {0}", backupFileName))
                             Dim downloadedFiles(0) As String
                             downloadedFiles(0) = surveyFileName
-                            ' Only files whose last entry imported are renamed. The others are
+                            ' Only files whose entries all imported are renamed. The others are
                             ' left unchanged on the server.
                             Me.moveManMobileService.RenameSurveyDataFile(downloadedFiles)
                         Else
