@@ -25,7 +25,7 @@ Public Class tblSurveyMode
     ''' <summary>
     ''' Never sent on insert; the generated number is read back into the field after the insert.
     ''' </summary>
-    <Column(Storage:="_SurveyModeID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)> _
+    <Column(Storage:="_SurveyModeID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)> _
     Public Property SurveyModeID() As Integer
         Get
             Return Me._SurveyModeID
