@@ -23,7 +23,7 @@ Public Class tblSurveyPackType
     ''' <summary>
     ''' Never sent on insert; the generated number is read back into the field after the insert.
     ''' </summary>
-    <Column(Storage:="_SurveyPackTypeID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)> _
+    <Column(Storage:="_SurveyPackTypeID", AutoSync:=AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)> _
     Public Property SurveyPackTypeID() As Integer
         Get
             Return Me._SurveyPackTypeID
