@@ -66,4 +66,18 @@ Public Class SurveyTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FileIsNotMarkedDoneWhenAnEarlierSurveyInItFailsToImport()
+        Dim broken = SurveyXml(NewClient(), "1")
+        broken.<tblXMLSurveyRoom>.Single().Add(<RoomImage1>not base64!</RoomImage1>)
+        Dim name = PutSurvey(broken, SurveyXml(NewClient(), "1"))
+        Try
+            Tick()
+
+            Assert.True(File.Exists(Path.Combine(MoverFolder("surveys"), name)))
+        Finally
+            File.Delete(Path.Combine(MoverFolder("surveys"), name))
+        End Try
+    End Sub
+
 End Class

@@ -125,11 +125,13 @@ Public Module TestData
                </Root>
     End Function
 
-    ''' <summary>Leaves a finished-survey zip on the server for the mover; returns its file name.</summary>
-    Public Function PutSurvey(survey As XElement) As String
+    ''' <summary>Leaves a finished-survey zip on the server for the mover, one entry a survey; returns its file name.</summary>
+    Public Function PutSurvey(ParamArray surveys() As XElement) As String
         Dim name = "Survey-" & Guid.NewGuid().ToString("N") & ".zip"
         Using zip As New ZipFile()
-            zip.AddEntry("Survey.xml", survey.ToString())
+            For i = 0 To surveys.Length - 1
+                zip.AddEntry("Survey" & i & ".xml", surveys(i).ToString())
+            Next
             zip.Save(Path.Combine(MoverFolder("surveys"), name))
         End Using
         Return name

@@ -906,7 +906,7 @@ Public Class Service1
         Catch ex As Exception
             log.Error("Error inside WriteToXMLWriter ", ex)
             EventLog.WriteEntry("Inside WriteToXMLWriter, Error occured while writing data to xmlwriter : " + ex.Message)
-
+            Throw
         End Try
     End Sub
 
@@ -977,6 +977,8 @@ Public Class Service1
 
                         '' Unzip the file
                         zip = ZipFile.Read(filePath)
+                        '' The file is marked done on the server only when every entry has imported
+                        Dim allImported As Boolean = zip.Count > 0
                         For Each entry As ZipEntry In zip.Entries
                             If File.Exists(directoryPath + "\" + entry.FileName) Then
                                 File.Delete(directoryPath + "\" + entry.FileName)
@@ -987,16 +989,18 @@ Public Class Service1
                             If result Then
                                 log.Info(String.Format("Data has imported successfully for {0}", importFileName))
                                 EventLog.WriteEntry("Data has imported successfully for " + importFileName, EventLogEntryType.SuccessAudit)
-
-                                '' Now update the app database.
-                                Dim strFiles As String() = New String(0) {}
-                                strFiles(0) = importFileName
-                                moveManMobileService.RenameSurveyDataFile(strFiles)
                             Else
+                                allImported = False
                                 log.Warn("Failed to import the data.")
                                 EventLog.WriteEntry("Data has failed to import for " + importFileName, EventLogEntryType.FailureAudit)
                             End If
                         Next
+                        If allImported Then
+                            '' Now update the app database.
+                            Dim strFiles As String() = New String(0) {}
+                            strFiles(0) = importFileName
+                            moveManMobileService.RenameSurveyDataFile(strFiles)
+                        End If
 
                         '' Dispose the zip. To avoid file being in use error while deleting the folder
                         zip.Dispose()
@@ -1460,12 +1464,13 @@ Public Class Service1
             odbcDataReader = odbcCommand.ExecuteReader()
             If odbcDataReader.HasRows Then
                 odbcDataReader.Read()
-                Return odbcDataReader.Item(0).ToString()
+                Return If(odbcDataReader.IsDBNull(0), "0", odbcDataReader.Item(0).ToString())
             Else
                 Return 0
             End If
-        Catch
-            Return 0
+        Catch ex As Exception
+            log.Error("GetLatestRoomID Error ", ex)
+            Throw
         Finally
             odbcDataReader.Close()
             odbcDataReader = Nothing
@@ -1847,7 +1852,7 @@ Public Class Service1
                     DeleteFile(subDirectory)
                     log.Info(String.Format("File has deleted {0} ", subDirectory))
                     log.Info(String.Format("Deleting directory {0} ", subDirectory))
-                    Directory.Delete(subDirectory)
+                    DeleteFileFolder(subDirectory)
                     log.Info(String.Format("Directory deleted {0} ", subDirectory))
                 Next
             End If
