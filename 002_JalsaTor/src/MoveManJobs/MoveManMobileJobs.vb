@@ -51,6 +51,7 @@ Public Class MoveManMobileJobs
                 log.Info(String.Format("Number of Job dates found to upload : {0}", dataSet.Tables(0).Rows.Count.ToString()))
                 For Each row In dataSet.Tables(0).Rows
                     Dim jobsData As Byte() = GetMoveManMobileJobsXmlData(Convert.ToDateTime(row("JobDate")).ToString("yyyy-MM-dd"))
+                    If jobsData Is Nothing Then Continue For
                     ' The date goes to the service as the raw column value, while the file name
                     ' uses the yyyy-MM-dd text.
                     Dim returnMessage = moveManMobileService.MoveManMobileJobUpload(Me.moverCompanyID, row("JobDate"), jobsData, ".zip")
