@@ -22,7 +22,7 @@ Public Class tblSurveyMode
     ''' This identity column is omitted from inserts. Its server value is copied back only after
     ''' an insert.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyModeID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyModeID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
     Public Property SurveyModeID() As Integer
         Get
             Return Me._SurveyModeID

@@ -24,7 +24,7 @@ Public Class tblSurveyModeTranslation
     ''' AutoSync.Always re-reads this identity after updates as well as inserts. The lookup
     ''' tables' keys use OnInsert.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyModeTranslationID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.Always, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyModeTranslationID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.Always, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
     Public Property SurveyModeTranslationID() As Integer
         Get
             Return Me._SurveyModeTranslationID

@@ -20,7 +20,7 @@ Public Class tblSurveyPackType
     ''' This identity column is never written on insert. OnInsert copies the server's value back
     ''' afterwards.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyPackTypeID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyPackTypeID", AutoSync:=Global.System.Data.Linq.Mapping.AutoSync.OnInsert, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=Global.System.Data.Linq.Mapping.UpdateCheck.Never)> _
     Public Property SurveyPackTypeID() As Integer
         Get
             Return Me._SurveyPackTypeID

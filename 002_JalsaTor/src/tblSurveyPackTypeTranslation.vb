@@ -34,7 +34,7 @@ Public Class tblSurveyPackTypeTranslation
     ''' <summary>
     ''' Database identity; Always reads it back after each insert and update.
     ''' </summary>
-    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyPackTypeTranslationID", AutoSync:=AutoSync.Always, DbType:="Int NOT NULL IDENTITY", IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyPackTypeTranslationID", AutoSync:=AutoSync.Always, DbType:="Int NOT NULL IDENTITY", IsPrimaryKey:=True, IsDbGenerated:=True, UpdateCheck:=UpdateCheck.Never)>
     Public Property SurveyPackTypeTranslationID() As Integer
         Get
             Return Me._SurveyPackTypeTranslationID
@@ -64,7 +64,7 @@ Public Class tblSurveyPackTypeTranslation
         End Set
     End Property
 
-    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyPackTypeID", DbType:="Int NOT NULL", IsPrimaryKey:=True, UpdateCheck:=UpdateCheck.Never)>
+    <Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_SurveyPackTypeID", DbType:="Int NOT NULL", UpdateCheck:=UpdateCheck.Never)>
     Public Property SurveyPackTypeID() As Integer
         Get
             Return Me._SurveyPackTypeID
