@@ -496,12 +496,12 @@ Partial Public Class Main
             moveManMobileJob = New MoveManMobileJobs(sqlConnection, log)
         End If
 
-        ' 0 means uploaded, 1 means failed, and any other value is reported as no data to upload.
-        Dim ErrorMessage As Integer = moveManMobileJob.UploadMoveManMobileJobData()
+        ' Any value other than Success and Failed is reported as no data to upload.
+        Dim uploadResult As Integer = moveManMobileJob.UploadMoveManMobileJobData()
 
-        If ErrorMessage = 0 Then
+        If uploadResult = Result.Success Then
             MessageBox.Show("MoveManMobile Jobs data uploaded successfully.")
-        ElseIf ErrorMessage = 1 Then
+        ElseIf uploadResult = Result.Failed Then
             MessageBox.Show("Failed to upload the MoveManMobile Jobs data.")
         Else
             MessageBox.Show("No Jobs Data found to upload.")
@@ -514,9 +514,9 @@ Partial Public Class Main
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         Try
-            Dim ErrorMessage As Integer = moveManMobileJob.DownloadMoveManMobileJobData()
-            ' Any non-zero result is reported as a failed import.
-            If ErrorMessage = 0 Then
+            Dim downloadResult As Integer = moveManMobileJob.DownloadMoveManMobileJobData()
+            ' Any result other than Success is reported as a failed import.
+            If downloadResult = Result.Success Then
                 MessageBox.Show("Job details has been imported successfully.", "MoveMan Job", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Failed to import the MoveMan Job data.", "MoveMan Job", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

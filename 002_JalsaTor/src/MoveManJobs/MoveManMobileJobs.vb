@@ -25,8 +25,9 @@ Public Class MoveManMobileJobs
 
     ' MoveMan Jobs upload process.
     Public Function UploadMoveManMobileJobData() As Integer
-        ' Returns 0 when the window was processed, 2 when no job dates fall in it, and 1 on an
-        ' exception. Only a "success" reply is logged; any other reply does not stop the loop.
+        ' Returns Success when the window was processed, NothingFound when no job dates fall in it,
+        ' and Failed on an exception. Only a "success" reply is logged; any other reply does not
+        ' stop the loop.
         Dim selectQuery As String = String.Empty
         Dim sqlDataAdapter As SqlDataAdapter = Nothing
         Dim dataSet As DataSet = Nothing
@@ -60,22 +61,22 @@ Public Class MoveManMobileJobs
                     End If
                 Next
             Else
-                Return 2
+                Return Result.NothingFound
             End If
 
             log.Info(String.Format("End of MoveMan Job upload"))
-            Return 0
+            Return Result.Success
         Catch ex As Exception
             log.Info(String.Format("Failed to upload the Job data Error details : {0}", ex.Message))
-            Return 1
+            Return Result.Failed
         End Try
     End Function
 
 
     ''' <summary>
     ''' Downloads crew changes in five groups. Each record has its own Try, so a failing record is
-    ''' logged and skipped and the rest go on; the method still returns 0. It returns 1 only when
-    ''' opening the connection or fetching a list fails.
+    ''' logged and skipped and the rest go on; the method still returns Success. It returns Failed
+    ''' only when opening the connection or fetching a list fails.
     ''' </summary>
     Public Function DownloadMoveManMobileJobData() As Integer
         Dim myCommand As SqlCommand = Nothing
@@ -238,10 +239,10 @@ Public Class MoveManMobileJobs
                     End Try
                 Next
             End If
-            Return 0
+            Return Result.Success
         Catch ex As Exception
             log.Info(String.Format("Error while importing the data. Error details : {0}", ex.Message))
-            Return 1
+            Return Result.Failed
         Finally
             ' Runs on every exit, including an early failure, so the connection passed to the
             ' constructor is always left closed.
