@@ -41,16 +41,16 @@ Public Class MoveManMobileJobs
             ' The window runs from seven days before now to fourteen days after now, both ends
             ' inclusive. A run on day D therefore covers D-7 to D+14, or 22 calendar days. The
             ' yyyy-MM-dd text sorts in date order, so the comparison keeps that range.
-            Dim todayDate As String = Format(DateTime.Now.AddDays(-7), "yyyy-MM-dd")
-            Dim last14days As String = Format(DateTime.Now.AddDays(14), "yyyy-MM-dd")
+            Dim startDate As String = Format(DateTime.Now.AddDays(-7), "yyyy-MM-dd")
+            Dim endDate As String = Format(DateTime.Now.AddDays(14), "yyyy-MM-dd")
 
 
             ' ODBC binds the ? placeholders by position, and the names given to AddWithValue are
             ' ignored. Parameters must be added in the same order as the placeholders, here the
             ' start of the window and then the end.
             _OdbcCommand = New OdbcCommand("Select distinct JobDate from tblJobDate where JobDate>=? and JobDate<=? and Cancelled=0")
-            _OdbcCommand.Parameters.AddWithValue("@startDate", todayDate)
-            _OdbcCommand.Parameters.AddWithValue("@endDate", last14days)
+            _OdbcCommand.Parameters.AddWithValue("@startDate", startDate)
+            _OdbcCommand.Parameters.AddWithValue("@endDate", endDate)
             _OdbcDataAdapater.SelectCommand = _OdbcCommand
             _OdbcDataAdapater.SelectCommand.Connection = odbcConnection
 
