@@ -172,16 +172,16 @@ Public Class Service1
 
                     log.Info("Checking appointment is exist on the server")
                     If Not moveManMobileService.CheckAppointmentByAppIDAndMoverID(appointmentID, moverCompanyID) Then
-                        log.Info(String.Format("Appointment {0} does not exist on the server", Convert.ToString(appointmentID)))
-                        EventLog.WriteEntry("Fetching byte data for appointment id : " + appointmentID.ToString())
+                        log.Info(String.Format("Appointment {0} does not exist on the server", appointmentID))
+                        EventLog.WriteEntry("Fetching byte data for appointment id : " + appointmentID)
                         Dim xmlByteData As Byte() = CreateXML(Integer.Parse(appointmentID), Convert.ToInt32(dataRow("ClientID")))
 
                         If xmlByteData Is Nothing Then
-                            log.Info(String.Format("Survey data is empty for appointment id {0} :", Convert.ToString(appointmentID)))
-                            EventLog.WriteEntry("MoveMan Mobile Linker", "Got empty data for appointment id : " + appointmentID.ToString())
+                            log.Info(String.Format("Survey data is empty for appointment id {0} :", appointmentID))
+                            EventLog.WriteEntry("MoveMan Mobile Linker", "Got empty data for appointment id : " + appointmentID)
                         Else
                             log.Info(String.Format("Survey data : {0}", xmlByteData.Length.ToString()))
-                            EventLog.WriteEntry("MoveMan Mobile Linker", "Got data for appointment id : " + appointmentID.ToString())
+                            EventLog.WriteEntry("MoveMan Mobile Linker", "Got data for appointment id : " + appointmentID)
                         End If
 
                         If moveManMobileService Is Nothing Then
@@ -194,7 +194,7 @@ Public Class Service1
                         '' Removing extra string from the result data. For example : "the result data is successfully updated, data.zip"
                         result = result.Remove(result.LastIndexOf("."))
                         log.Info(String.Format("Done. Result : {0}", result))
-                        EventLog.WriteEntry("MoveMan Mobile Linker", result + " for appointment id : " + appointmentID.ToString())
+                        EventLog.WriteEntry("MoveMan Mobile Linker", result + " for appointment id : " + appointmentID)
                     Else
                         log.Info("Appointment exists on the server.")
                     End If

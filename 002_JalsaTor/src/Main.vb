@@ -147,7 +147,7 @@ Partial Public Class Main
     ''' uploaded in that run. The exception is then passed on to the caller.
     ''' </summary>
     Private Function InsertAppointments() As Integer
-        Dim uploadedAppointmentNumber As Integer
+        Dim appointmentFound As Integer
         Try
             log.Info("===============InsertAppointment - Start===============")
 
@@ -176,7 +176,7 @@ Partial Public Class Main
                         Dim appointmentExist As Boolean = moveManMobileService.CheckAppointmentByAppIDAndMoverID(appointmentID, moverCompanyID)
 
                         If appointmentExist = False Then
-                            log.Info(String.Format("Appointment {0} does not exist on the server", Convert.ToString(appointmentID)))
+                            log.Info(String.Format("Appointment {0} does not exist on the server", appointmentID))
 
                             'Generate the xml file for survey data
                             Dim zipSurveyData() As Byte = CreateXml(Integer.Parse(appointmentID), Convert.ToInt32(row("ClientID")))
@@ -184,9 +184,9 @@ Partial Public Class Main
 
                             If Not zipSurveyData Is Nothing Then
                                 log.Info(String.Format("Survey data : {0}", zipSurveyData.Length.ToString))
-                                SetStatusMessage("Uploading survey data for appointment ID " + appointmentID.ToString())
+                                SetStatusMessage("Uploading survey data for appointment ID " + appointmentID)
 
-                                log.Info(String.Format("Uploading survey data for appointment ID {0}", appointmentID.ToString()))
+                                log.Info(String.Format("Uploading survey data for appointment ID {0}", appointmentID))
                                 Dim result As String = moveManMobileService.MoveManMobileMoverUpload1(moverCompanyID, appointmentID, appointmentDate, appointmentText, userEmail, zipSurveyData, ".zip", Nothing, ConfigurationManager.AppSettings("version").ToString())
                                 ' Drops the last period and everything after it. A result with no
                                 ' period makes Remove throw, which ends the loop through the
@@ -195,12 +195,12 @@ Partial Public Class Main
                                 log.Info(String.Format("Done. Result : {0}", result))
 
                             Else
-                                log.Info(String.Format("Survey data is empty for appointment id {0} :", Convert.ToString(appointmentID)))
+                                log.Info(String.Format("Survey data is empty for appointment id {0} :", appointmentID))
                             End If
 
                             ' Set even when no zip was built, so the caller reports success for an
                             ' appointment that had no survey data sent.
-                            uploadedAppointmentNumber = True
+                            appointmentFound = True
                         Else
                             log.Info("Appointment already exists on the server.")
 
@@ -220,7 +220,7 @@ Partial Public Class Main
             log.Info("===============InsertAppointment - End===============")
         End Try
 
-        Return uploadedAppointmentNumber
+        Return appointmentFound
     End Function
 
 #End Region
