@@ -67,6 +67,26 @@ Public Class SurveyTests
     End Sub
 
     <Fact>
+    Public Sub SurveyWhoseOwnRowFailsLeavesNothingAndIsNotMarkedDone()
+        Dim client = NewClient()
+        Dim survey = SurveyXml(client, "1")
+        ' A distance with a fraction does not go into the whole-number column: the tblSurvey insert fails.
+        survey.<tblXMLSurvey>.Single().Add(<DistanceM>2.5</DistanceM>)
+        ' Without rooms the answers and the quote come next.
+        survey.<tblXMLSurveyRoom>.Remove()
+        survey.<tblXMLSurveyItem>.Remove()
+        Dim name = PutSurvey(survey)
+        Try
+            Tick()
+
+            Assert.Null(Scalar("SELECT QuoteID FROM tblQuote WHERE ClientID = @p0", client))
+            Assert.True(File.Exists(Path.Combine(MoverFolder("surveys"), name)))
+        Finally
+            File.Delete(Path.Combine(MoverFolder("surveys"), name))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FileIsNotMarkedDoneWhenAnEarlierSurveyInItFailsToImport()
         Dim broken = SurveyXml(NewClient(), "1")
         broken.<tblXMLSurveyRoom>.Single().Add(<RoomImage1>not base64!</RoomImage1>)

@@ -1195,6 +1195,7 @@ Public Class Service1
                     log.Info(String.Format("New Survey ID : {0}", surveyID))
                 Catch ex As Exception
                     log.Error("Survey table update", ex)
+                    Throw
                 End Try
                 EventLog.WriteEntry("MoveMan Mobile Linker", "Survey successfully saved with survey id " + surveyID)
             Else

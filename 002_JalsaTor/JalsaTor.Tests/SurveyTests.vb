@@ -94,6 +94,21 @@ Public Class SurveyTests
     End Sub
 
     <Fact>
+    Public Sub SurveyWhoseOwnRowFailsRollsBackAndStaysOnTheServer()
+        Dim clientID As Integer = Data.NewClient("BadDistance")
+        ' A distance with a fraction does not go into the whole-number column: the tblSurvey insert fails.
+        Dim failing As XElement = Survey(clientID)
+        failing.Add(New XElement("DistanceM", "2.5"))
+        Dim zip As String = PutSurvey(New XElement("Root", Client(clientID), failing, Quote(clientID, "17/12/2026"),
+            New XElement("tblXMLSurveyRoom", New XElement("SurveyRoomID", "1"), New XElement("Description", "Attic"))))
+
+        Assert.Equal({"Failed to import surveys."}, Download())
+
+        Assert.Equal(0, CInt(Data.Scalar("SELECT COUNT(*) FROM tblQuote WHERE ClientID = @p0", clientID)))
+        Assert.True(File.Exists(zip))
+    End Sub
+
+    <Fact>
     Public Sub FileStaysOnTheServerWhenAnEarlierSurveyInItFails()
         Dim broken As Integer = Data.NewClient("BrokenFirst"), good As Integer = Data.NewClient("GoodLast")
         Dim zip As String = PutSurvey(New XElement("Root", Client(broken), Survey(broken), Quote(broken, "31/13/2026")),

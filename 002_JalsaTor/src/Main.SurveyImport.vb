@@ -25,8 +25,8 @@ Partial Public Class Main
     ''' </summary>
     Private Function SaveDataToDatabase(ByVal fileName As String) As Boolean
 
-        ' Stays "0" when there is no tblXMLSurvey element or when the survey insert fails. Later
-        ' room and question inserts use whatever value it holds.
+        ' Stays "0" when there is no tblXMLSurvey element. Later room and question inserts use
+        ' whatever value it holds.
         Dim SurveyID As String = Convert.ToString(0)
         Dim xmlXDocument As New XmlDocument
         Dim SaveSurveyQuestion As String = String.Empty
@@ -193,15 +193,14 @@ Partial Public Class Main
                 ' Required before ExecuteScalar, because the connection has a pending transaction.
                 cmdSrv.Transaction = transaction
 
-                ' This is the only insert whose failure is caught locally. The error is logged and
-                ' the import carries on with SurveyID still "0", so rooms and survey questions are
-                ' then inserted under survey ID 0. Every other failure reaches the outer Catch and
-                ' rolls back.
+                ' A failed survey insert is logged here and passed on to the outer Catch, which
+                ' rolls back, as every other failure does.
                 Try
                     SurveyID = cmdSrv.ExecuteScalar().ToString
                     log.Info(String.Format("New Survey ID : {0}", SurveyID))
                 Catch ex As Exception
                     log.Error("Survey table update", ex)
+                    Throw
                 End Try
            
             Else
