@@ -48,4 +48,22 @@ Public Class AppointmentTests
         Assert.True(File.Exists(ServerAppointment(past)))
     End Sub
 
+    <Fact>
+    Public Sub ChangedAndRemovedAppointmentsAreSentWhenTheirSurveyDataCannotBeWritten()
+        Dim changed = NewAppointment(Today.AddDays(6), "Survey at Kiln Lane")
+        PutServerAppointment(changed, Today.AddDays(6), "Survey at Old Lane")
+        Dim removed = changed + 1000000
+        PutServerAppointment(removed, Today.AddDays(7), "Cancelled survey")
+        ' A file where the survey-data folder goes: CreateXML fails.
+        File.WriteAllText(Service1.directoryPath, "")
+        Try
+            Tick()
+        Finally
+            File.Delete(Service1.directoryPath)
+        End Try
+
+        Assert.Equal("Survey at Kiln Lane", XElement.Load(ServerAppointment(changed)).<appointmentDetails>.Value)
+        Assert.False(File.Exists(ServerAppointment(removed)))
+    End Sub
+
 End Class

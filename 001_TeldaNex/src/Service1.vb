@@ -354,7 +354,7 @@ Public Class Service1
                             For Each dataRow As DataRow In dataSet.Tables(0).Rows
                                 EventLog.WriteEntry("MoveMan Mobile Linker", "Updating appointment id : " + Convert.ToString(dataRow("ID")))
                                 Dim xmlByteData As Byte() = CreateXML(Integer.Parse(dataRow("ID")), Convert.ToInt32(dataRow("ClientID")))
-                                If xmlByteData.Length > 0 Then
+                                If xmlByteData IsNot Nothing AndAlso xmlByteData.Length > 0 Then
                                     log.Info(String.Format(" Survey data : {0} ", xmlByteData.Length.ToString()))
                                     EventLog.WriteEntry("MoveMan Mobile Linker", "Fetched data successfully for appointment id=" + Convert.ToString(dataRow("ID")))
                                 Else
@@ -862,7 +862,9 @@ Public Class Service1
             EventLog.WriteEntry("Error occured while creating xml file : " + ex.Message)
             Return Nothing
         Finally
-            xmlWriter.Close()
+            If xmlWriter IsNot Nothing Then
+                xmlWriter.Close()
+            End If
             xmlWriter = Nothing
         End Try
     End Function

@@ -59,4 +59,29 @@ Public Class AppointmentTests
         Assert.Equal(CStr(id), Data.ZipXml(Path.Combine(folder, id & ".zip")).Root.Element("tblAppointmentDiary").Element("ID").Value)
     End Sub
 
+    <Fact>
+    Public Sub ChangedAndRemovedAppointmentsAreSentWhenTheirSurveyDataCannotBeWritten()
+        Dim folder As String = Path.Combine(Data.UseMover(Mover), "appointments")
+        Dim id As Integer = NewAppointment("Survey at 4 Hill Rd")
+        ' On the server with an older text, and one the database no longer has.
+        Data.WriteRecord(Path.Combine(folder, id & ".xml"), "appointment", "moverCompanyID", Mover, "appointmentID", id,
+                         "appointmentDate", Date.Today.AddDays(1).ToString("yyyy-MM-dd'T'10:00:00"), "appointmentDetails", "Survey at 5 Hill Rd",
+                         "emailAddress", "", "uploadedFile", "")
+        Data.WriteRecord(Path.Combine(folder, "999998.xml"), "appointment", "moverCompanyID", Mover, "appointmentID", 999998,
+                         "appointmentDate", Date.Today.AddDays(2).ToString("yyyy-MM-dd'T'10:00:00"), "appointmentDetails", "Gone",
+                         "emailAddress", "", "uploadedFile", "")
+        ' A file where the survey-data folder goes: CreateXml fails.
+        File.WriteAllText(Main.DirectoryPath, "")
+        Try
+            Using ui As New Dialogs(), form = ui.OpenMain()
+                form.cmdUploadSurveydata.PerformClick()
+            End Using
+        Finally
+            File.Delete(Main.DirectoryPath)
+        End Try
+
+        Assert.Equal("Survey at 4 Hill Rd", XElement.Load(Path.Combine(folder, id & ".xml")).Element("appointmentDetails").Value)
+        Assert.False(File.Exists(Path.Combine(folder, "999998.xml")))
+    End Sub
+
 End Class

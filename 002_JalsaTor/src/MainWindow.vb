@@ -84,9 +84,9 @@ Partial Public Class Main
                                 'create xml
                                 tradingSurveyFlatFileBytes = Me.CreateXml(Integer.Parse(datarow("ID")), Convert.ToInt32(datarow("ClientID")))
 
-                                ' A zero-length payload is logged as a failure, but the
+                                ' A missing or zero-length payload is logged as a failure, but the
                                 ' appointment is still sent to the service.
-                                If tradingSurveyFlatFileBytes.Length > 0 Then
+                                If tradingSurveyFlatFileBytes IsNot Nothing AndAlso tradingSurveyFlatFileBytes.Length > 0 Then
                                     log.Info(String.Format(" Survey data : {0} ", tradingSurveyFlatFileBytes.Length.ToString))
                                     SetStatusMessage(String.Concat("Fetched data for appointment id : ", Convert.ToString(datarow("ID")), " ......"))
                                 Else
