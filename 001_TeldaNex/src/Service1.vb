@@ -917,6 +917,7 @@ Public Class Service1
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub GetMoverCompanyID()
+        moverCompanyID = 0
         Try
             If odbcConnection Is Nothing Then
                 Return
