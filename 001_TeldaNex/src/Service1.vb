@@ -25,6 +25,7 @@ Public Class Service1
     Dim xDocument As XDocument = Nothing
     Dim moveManMobileJob As MoveManMobileJobs = Nothing
     Dim odbcTransaction As OdbcTransaction = Nothing
+    Private ReadOnly tickLock As New Object
     Private components As System.ComponentModel.IContainer
 
     Private Declare Function SQLDataSources Lib "ODBC32.DLL" (ByVal henv As IntPtr, ByVal fDirection As Short, ByVal szDSN As String, ByVal cbDSNMax As Short, ByRef pcbDSN As Short, ByVal szDescription As String, ByVal cbDescriptionMax As Short, ByRef pcbDescription As Short) As Short
@@ -60,6 +61,8 @@ Public Class Service1
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub Timer1_Elapsed(sender As System.Object, e As System.Timers.ElapsedEventArgs) Handles Timer_App.Elapsed
+        '' A tick that comes while the last one still runs is skipped: both would use the same connection, files and transaction.
+        If Not Threading.Monitor.TryEnter(tickLock) Then Return
         Try
             log.Info("MoveManLinker service started")
             log.Info("==============================")
@@ -132,6 +135,7 @@ Public Class Service1
             log.Error("Error occured while inserting and updating ", ex)
             EventLog.WriteEntry("MoveMan Mobile Linker", "Error occured while inserting and updating: " + ex.Message)
         Finally
+            Threading.Monitor.Exit(tickLock)
             If odbcConnection IsNot Nothing AndAlso odbcConnection.State = ConnectionState.Open Then
                 odbcConnection.Close()
             End If
