@@ -54,7 +54,8 @@ Public Class AppointmentTests
         PutServerAppointment(changed, Today.AddDays(6), "Survey at Old Lane")
         Dim removed = changed + 1000000
         PutServerAppointment(removed, Today.AddDays(7), "Cancelled survey")
-        ' A file where the survey-data folder goes: CreateXML fails.
+        ' A file where the survey-data folder goes (the program may have left the folder): CreateXML fails.
+        If Directory.Exists(Service1.directoryPath) Then Directory.Delete(Service1.directoryPath, True)
         File.WriteAllText(Service1.directoryPath, "")
         Try
             Tick()

@@ -70,7 +70,8 @@ Public Class AppointmentTests
         Data.WriteRecord(Path.Combine(folder, "999998.xml"), "appointment", "moverCompanyID", Mover, "appointmentID", 999998,
                          "appointmentDate", Date.Today.AddDays(2).ToString("yyyy-MM-dd'T'10:00:00"), "appointmentDetails", "Gone",
                          "emailAddress", "", "uploadedFile", "")
-        ' A file where the survey-data folder goes: CreateXml fails.
+        ' A file where the survey-data folder goes (a download may have left the folder): CreateXml fails.
+        If Directory.Exists(Main.DirectoryPath) Then Directory.Delete(Main.DirectoryPath, True)
         File.WriteAllText(Main.DirectoryPath, "")
         Try
             Using ui As New Dialogs(), form = ui.OpenMain()
